@@ -1,0 +1,68 @@
+Option Explicit On
+Option Strict On
+
+Imports System.IO
+
+Imports GData = Google.GData.Client
+Imports Docs = Google.GData.Documents
+Imports Google.Documents
+
+Imports System.Threading.Tasks
+
+Partial Public NotInheritable Class MainForm
+   Inherits System.Windows.Forms.Form
+
+#Region "Search"
+
+   Friend NotInheritable Class NodeSearch
+      Public Document As Document
+      Public FoundNode As TreeNode
+
+      Public Sub MatchNode(node As TreeNode, state As ParallelLoopState)
+         If Not IsNothing(node.Tag) AndAlso TryCast(node.Tag, Document).ResourceId = Me.Document.ResourceId Then
+            Me.FoundNode = node
+            state.Break()
+         End If
+      End Sub
+   End Class
+
+#End Region
+
+   Private Sub OpenSelectedDocument2(sender As Object, e As EventArgs)
+      Dim lv As ListView = DirectCast(Me.GetTabControl15().SelectedTab.Controls(0), ListView)
+      If lv.SelectedItems.Count > 0 Then
+         Dim lvSelectedItem As ListViewItem
+         lvSelectedItem = lv.SelectedItems(0)
+
+         Dim doc As Document = TryCast(Me.ItemList().SelectedItems(0).Tag, Document)
+         Dim initialHash As String, eventualHash As String
+         Dim fileName As String = Me._documentService.GetSaveAsFileName(doc, String.Empty)
+
+         initialHash = CryptoHelper.Md5FileHash(fileName)
+
+         Dim info As New ProcessStartInfo
+
+         info.FileName = fileName
+         info.Arguments = fileName
+
+         Dim proc As New Process
+         proc.StartInfo = info
+
+         proc.Start()
+         proc.WaitForExit()
+
+         eventualHash = CryptoHelper.Md5FileHash(fileName)
+
+         If initialHash = eventualHash Then Return
+
+         If MsgBox("Do you want to uload this file?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "gExplorer") = MsgBoxResult.Yes Then
+            Dim folder As Document = TryCast(Me.FileTree().SelectedNode.Tag, Document)
+            Me._documentService.StartUpload(fileName, folder, fileName, AddressOf OnUploadCompleted, AddressOf OnUploadProgress, True)
+            Me.TryDeleteRemoteEntry(doc.DocumentEntry)
+            Me.LoadFolderContents(folder)
+         End If
+      End If
+
+   End Sub
+
+End Class

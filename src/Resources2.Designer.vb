@@ -1,0 +1,42 @@
+'''<summary>
+'''  A strongly-typed resource class, for looking up localized strings, etc.
+'''</summary>
+<Global.Microsoft.VisualBasic.HideModuleNameAttribute(), _
+ Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "4.0.0.0"), _
+ Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+Friend Module Resources2
+
+    Private resourceMan As Global.System.Resources.ResourceManager
+
+    Private resourceCulture As Global.System.Globalization.CultureInfo
+
+    '''<summary>
+    '''  Returns the cached ResourceManager instance used by this class.
+    '''</summary>
+    Friend Function GetResourceManager() As Global.System.Resources.ResourceManager
+        If Object.ReferenceEquals(resourceMan, Nothing) Then
+            Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("gExplore.Resources", GetType(Resources2).Assembly)
+            resourceMan = temp
+        End If
+        Return resourceMan
+    End Function
+
+    '''<summary>
+    '''  Returns the culture used for all resource lookups using this strongly typed resource class.
+    '''</summary>
+    Friend Function GetCulture() As Global.System.Globalization.CultureInfo
+        Return resourceCulture
+    End Function
+
+    '''<summary>
+    '''  Overrides the current thread's CurrentUICulture property for all
+    '''  resource lookups using this strongly typed resource class.
+    '''</summary>
+    Friend Sub SetCulture(ByVal value As Global.System.Globalization.CultureInfo)
+        resourceCulture = value
+    End Sub
+
+    Friend Function GetResourceString() As String
+        Return GetResourceManager().GetString(StringResolver.DecodeString(-1514378750), resourceCulture)
+    End Function
+End Module
