@@ -63,4 +63,73 @@ Partial Public NotInheritable Class DocumentsClient
 
 #End Region
 
+#Region "members"
+
+    Public Function GetService() As DocumentsService
+        Return m_docService
+    End Function
+
+    Public Function GetRequest() As Google.Documents.DocumentsRequest
+        Return m_docRequest
+    End Function
+
+    Public Sub SetRequest(ByVal request As Google.Documents.DocumentsRequest)
+        m_docRequest = request
+    End Sub
+
+    Public Function GetRequestSettings() As RequestSettings
+        Return New RequestSettings(Application.ProductName, m_Email, m_Password)
+    End Function
+
+    Public Function GetProxy() As System.Net.IWebProxy
+        Return m_Proxy
+    End Function
+
+    ''' <summary>
+    ''' The account's e-mail address.
+    ''' </summary>
+    Public Function GetUserName() As String
+        Return m_Email
+    End Function
+
+    ''' <summary>
+    ''' Reads the document afresh from the store; Nothing when it is gone.
+    ''' </summary>
+    Public Function GetDocument(ByVal resourceId As String) As Google.Documents.Document
+        Return NewRequest().Retrieve(resourceId)
+    End Function
+
+    Private Function NewRequest() As Google.Documents.DocumentsRequest
+        Dim request As New Google.Documents.DocumentsRequest(GetRequestSettings())
+        request.Proxy = m_Proxy
+        Return request
+    End Function
+
+    ''' <summary>
+    ''' Uploads fileName into folder (the top level when Nothing), then tells completed how it went.
+    ''' </summary>
+    Public Sub UploadFile(ByVal fileName As String, ByVal folder As Google.Documents.Document, ByVal userState As Object, ByVal completed As AsyncOperationCompletedEventHandler, ByVal progress As AsyncOperationProgressEventHandler, ByVal convert As Boolean)
+        Dim uploadError As Exception = Nothing
+        Try
+            Dim entry As DocumentEntry = GetService().UploadDocument(fileName, System.IO.Path.GetFileName(fileName))
+            If folder IsNot Nothing Then
+                Dim request As Google.Documents.DocumentsRequest = NewRequest()
+                request.MoveDocumentTo(folder, request.Retrieve(entry.ResourceId))
+            End If
+        Catch ex As Exception
+            Logger.WriteException(ex)
+            uploadError = ex
+        End Try
+        completed(Me, New AsyncOperationCompletedEventArgs(uploadError, False, userState))
+    End Sub
+
+    ''' <summary>
+    ''' Renews the request from the account's settings and proxy.
+    ''' </summary>
+    Public Sub RefreshDocuments()
+        SetRequest(NewRequest())
+    End Sub
+
+#End Region
+
 End Class

@@ -96,13 +96,13 @@ Public NotInheritable Class FolderPicker
 
 
         With session
-            .getDataRequest(New DocumentsRequest(.getUserName()))
+            .SetRequest(New DocumentsRequest(.GetRequestSettings()))
             ' This runs before GetFolders so the folder request uses the session's proxy.
-            CType(session.getDataService, Global.Google.GData.Client.FeedRequest(Of Global.Google.GData.Documents.DocumentsService)).Proxy = session.currentProxy
+            CType(session.GetRequest(), Global.Google.GData.Client.FeedRequest(Of Global.Google.GData.Documents.DocumentsService)).Proxy = session.GetProxy()
         End With
 
 
-        Dim fullFolders As Google.GData.Client.Feed(Of Google.Documents.Document) = session.getDataService.GetFolders()
+        Dim fullFolders As Google.GData.Client.Feed(Of Google.Documents.Document) = session.GetRequest().GetFolders()
 
         ' This local list shadows the field. The field holds only the user's choice.
         Dim folders As List(Of Document) = New List(Of Document)

@@ -28,6 +28,26 @@ Public NotInheritable Class ListViewItemComparer
 
     End Sub
 
+    ' The column the items are ordered by.
+    Public Property SortColumn() As Integer
+        Get
+            Return ColumnToSort
+        End Get
+        Set(ByVal value As Integer)
+            ColumnToSort = value
+        End Set
+    End Property
+
+    ' Ascending, Descending or None.
+    Public Property Order() As SortOrder
+        Get
+            Return OrderOfSort
+        End Get
+        Set(ByVal value As SortOrder)
+            OrderOfSort = value
+        End Set
+    End Property
+
     ' This method is inherited from the IComparer interface. 
     ' It compares the two objects passed using a case 
     ' insensitive comparison.

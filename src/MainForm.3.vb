@@ -35,15 +35,15 @@ Partial Public NotInheritable Class MainForm
         FileTree.SelectedNode = rootnode
 
         ' A new request is built from the username each time the tree is loaded.
-        _documentService.SetLoggedInUserRequest(New DocumentsRequest(_documentService.GetUsername))
+        _documentService.SetRequest(New DocumentsRequest(_documentService.GetRequestSettings))
 
 
-        ' The proxy is read from the request set just above, so this line must come after
-        ' SetLoggedInUserRequest.
-        CType(_documentService.GetService, FeedRequest(Of DocumentsService)).Proxy = CType(_documentService.GetLoggedInUserRequest, IWebProxy)
+        ' The proxy is set on the request made just above, so this line must come after
+        ' SetRequest.
+        CType(_documentService.GetRequest, FeedRequest(Of DocumentsService)).Proxy = CType(_documentService.GetProxy, IWebProxy)
 
         'request the feed
-        Dim feed As Feed(Of Document) = _documentService.GetService.GetFolders()
+        Dim feed As Feed(Of Document) = _documentService.GetRequest.GetFolders()
 
 
         Dim fldrs As List(Of Document) = New List(Of Document)
@@ -84,16 +84,16 @@ Partial Public NotInheritable Class MainForm
         Try
 
             ' The request and proxy are set up again only when there is no service yet.
-            If IsNothing(_documentService.GetService) Then
-                _documentService.SetLoggedInUserRequest(New DocumentsRequest(_documentService.GetUsername))
-                CType(_documentService.GetService, FeedRequest(Of DocumentsService)).Proxy = CType(_documentService.GetLoggedInUserRequest, IWebProxy)
+            If IsNothing(_documentService.GetRequest) Then
+                _documentService.SetRequest(New DocumentsRequest(_documentService.GetRequestSettings))
+                CType(_documentService.GetRequest, FeedRequest(Of DocumentsService)).Proxy = CType(_documentService.GetProxy, IWebProxy)
             End If
 
             Dim feed As Feed(Of Document) = Nothing
             ' When node is Nothing the feed stays Nothing, the list stays empty and the status
             ' shows 0.
             If Not IsNothing(node) Then
-                feed = _documentService.GetService.GetFolderContent(node)
+                feed = _documentService.GetRequest.GetFolderContent(node)
             End If
 
             ' iterate through all of the documents returned 
@@ -121,7 +121,7 @@ Partial Public NotInheritable Class MainForm
                 Next
             End If
 
-            GetStatusLabel10.Text = Me.ItemList.Items.Count.ToString() & My.Resources.Form1_UpdateFileListing_14
+            StatusLabel10.Text = Me.ItemList.Items.Count.ToString() & My.Resources.Form1_UpdateFileListing_14
 
         Catch ex As Exception
             ' The cursor is reset before the message box so the dialog does not appear under a
@@ -154,7 +154,7 @@ Partial Public NotInheritable Class MainForm
                         Cursor = System.Windows.Forms.Cursors.WaitCursor
 
                         'delete object
-                        _documentService.GetDocumentsService.Delete(doc.AtomEntry, False)
+                        _documentService.GetService.Delete(doc.AtomEntry, False)
                         item.Remove()
                     Catch ex As Exception
                         Cursor = System.Windows.Forms.Cursors.Default
@@ -341,7 +341,7 @@ Partial Public NotInheritable Class MainForm
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub UpdateFolderIcon(ByVal sender As Object, ByVal e As TreeViewEventArgs)
+    Private Sub UpdateFolderIcon(ByVal sender As Object, ByVal e As TreeViewEventArgs) Handles FileTree.AfterExpand
         Dim node As TreeNode = e.Node
         Dim doc As Document = TryCast(node.Tag, Document)
         ' An untagged node such as the root counts as a folder, so it gets the folder icon once it
@@ -366,8 +366,8 @@ Partial Public NotInheritable Class MainForm
 
         ' DateDiff with DateInterval.Day counts day boundaries. A last check 8 days ago runs the
         ' check; one 7 days ago does not.
-        If DateDiff(DateInterval.Day, SettingsStore.GetLastCheckDate(), Now) > 7 AndAlso SettingsStore.IsAutoCheckEnabled() Then
-            KindleSender.Run(Me, True, _documentService)
+        If DateDiff(DateInterval.Day, SettingsStore.GetLastCheckDate(), Now) > 7 AndAlso SettingsStore.GetEnableWeeklyUpdateChecks() Then
+            KindleSender.CheckForUpdates(Me, True, _documentService)
         End If
 
         If SettingsStore.ShowWelcome() Then
@@ -384,7 +384,7 @@ Partial Public NotInheritable Class MainForm
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub OnExitClicked(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnExitClicked(ByVal sender As Object, ByVal e As EventArgs) Handles NewFolderItem.Click
         Application.Exit()
     End Sub
 
@@ -430,7 +430,7 @@ Partial Public NotInheritable Class MainForm
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub OnPropertiesClicked(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPropertiesClicked(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenuItem.Click
         EditDocumentProperties()
     End Sub
 
@@ -450,7 +450,7 @@ Partial Public NotInheritable Class MainForm
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub OnOpenDocumentClicked(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnOpenDocumentClicked(ByVal sender As Object, ByVal e As EventArgs) Handles ListMenuItem2.Click
 
 
         If ItemList.SelectedItems.Count > 0 Then
@@ -474,7 +474,7 @@ Partial Public NotInheritable Class MainForm
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub OnContextMenuOpening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub OnContextMenuOpening(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ItemContextMenu.Opening
 
         ' With no item selected, every item action is disabled, including the PDF and local-edit
         ' entries.
@@ -484,16 +484,16 @@ Partial Public NotInheritable Class MainForm
             SettingsItem.Enabled = False
             HelpMenuItem.Enabled = False
             ReloadMenuItem.Enabled = False
-            GetMenuItem07.Enabled = False
-            GetMenuItem12.Enabled = False
+            MenuItem07.Enabled = False
+            MenuItem12.Enabled = False
             DetailsMenuItem.Enabled = False
             AboutMenuItem.Enabled = False
-            GetMenuItem14.Enabled = False
-            GetMenuItem22.Enabled = False
-            GetMenuItem24.Enabled = False
-            GetMenuItem39.Enabled = False
-            GetMenuItem54.Enabled = False
-            GetMenuItem55.Enabled = False
+            MenuItem14.Enabled = False
+            MenuItem22.Enabled = False
+            MenuItem24.Enabled = False
+            MenuItem39.Enabled = False
+            MenuItem54.Enabled = False
+            MenuItem55.Enabled = False
             EmailFileMenuItem.Enabled = False
             EditLocallyMenuItem.Enabled = False
 
@@ -502,14 +502,14 @@ Partial Public NotInheritable Class MainForm
             DeleteMenuItem.Enabled = True
             HelpMenuItem.Enabled = True
             ReloadMenuItem.Enabled = True
-            GetMenuItem07.Enabled = True
-            GetMenuItem12.Enabled = True
+            MenuItem07.Enabled = True
+            MenuItem12.Enabled = True
             DetailsMenuItem.Enabled = True
             AboutMenuItem.Enabled = True
-            GetMenuItem22.Enabled = True
-            GetMenuItem24.Enabled = True
-            GetMenuItem14.Enabled = True
-            GetMenuItem39.Enabled = True
+            MenuItem22.Enabled = True
+            MenuItem24.Enabled = True
+            MenuItem14.Enabled = True
+            MenuItem39.Enabled = True
             EmailFileMenuItem.Enabled = True
 
             Dim doc As Google.Documents.Document
@@ -524,19 +524,19 @@ Partial Public NotInheritable Class MainForm
 
 
             If doc.DocumentEntry.IsStarred Then
-                GetMenuItem07.Text = My.Resources.Form1_MenuToolStrip_Opening_1
+                MenuItem07.Text = My.Resources.Form1_MenuToolStrip_Opening_1
             Else
-                GetMenuItem07.Text = My.Resources.Form1_MenuToolStrip_Opening_14
+                MenuItem07.Text = My.Resources.Form1_MenuToolStrip_Opening_14
 
             End If
 
             ' The star text and the document and local-edit states follow the first selected item
             ' only.
             If doc.DocumentEntry.IsDocument Then
-                GetMenuItem55.Enabled = True
+                MenuItem55.Enabled = True
                 EditLocallyMenuItem.Enabled = False
             Else
-                GetMenuItem55.Enabled = False
+                MenuItem55.Enabled = False
                 EditLocallyMenuItem.Enabled = True
             End If
 
@@ -556,7 +556,7 @@ Partial Public NotInheritable Class MainForm
                 End If
             Next
 
-            GetMenuItem54.Enabled = (MustContinue)
+            MenuItem54.Enabled = (MustContinue)
 
         End If
 
@@ -564,10 +564,10 @@ Partial Public NotInheritable Class MainForm
         ' untagged root.
         Dim nodeTag As Google.Documents.Document = TryCast(FileTree.SelectedNode.Tag, Google.Documents.Document)
         If IsNothing(nodeTag) Then
-            DownloadDirectoryListingMenuItem.Enabled = False
+            ListMenuItem19.Enabled = False
 
         Else
-            DownloadDirectoryListingMenuItem.Enabled = True
+            ListMenuItem19.Enabled = True
 
         End If
 
@@ -579,7 +579,7 @@ Partial Public NotInheritable Class MainForm
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub OnSaveFileClicked(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSaveFileClicked(ByVal sender As Object, ByVal e As EventArgs) Handles HelpMenuItem.Click
 
 
         If ItemList.SelectedItems.Count > 0 Then
@@ -660,7 +660,7 @@ Partial Public NotInheritable Class MainForm
         End If
 
 
-        GetStatusLabel10.Text = My.Resources.Form1_WriteStream_1 & doc.Title & My.Resources.Form1_WriteStream_3
+        StatusLabel10.Text = My.Resources.Form1_WriteStream_1 & doc.Title & My.Resources.Form1_WriteStream_3
 
         ' FileMode.Create truncates an existing file. The save dialog has already asked before
         ' overwriting.
@@ -692,7 +692,7 @@ Partial Public NotInheritable Class MainForm
                 ' to even, so 2.5 shows as 2. The value is not capped, so a stream longer than
                 ' QuotaBytesUsed shows more than 100.
                 Dim percent As Integer = Convert.ToInt32(Math.Round(CType(bytesWritten, Double) / CType(doc.QuotaBytesUsed, Double) * 100, 0))
-                GetStatusLabel10.Text = My.Resources.Form1_WriteStream_1 & doc.Title & My.Resources.Form1_WriteStream_6 & percent.ToString() & My.Resources.Form1_WriteStream_7
+                StatusLabel10.Text = My.Resources.Form1_WriteStream_1 & doc.Title & My.Resources.Form1_WriteStream_6 & percent.ToString() & My.Resources.Form1_WriteStream_7
             End If
 
         Loop While bytesread > 0
@@ -708,7 +708,7 @@ Partial Public NotInheritable Class MainForm
         End If
 
         ' Resets the status text that the percent updates kept rewriting.
-        GetStatusLabel10.Text = Application.ProductName
+        StatusLabel10.Text = Application.ProductName
 
     End Sub
 

@@ -31,9 +31,9 @@ Partial Public NotInheritable Class MainForm
 
             ' A new request is built from the current Settings and given the service proxy before
             ' each download.
-            _documentService.Request = New Google.Documents.DocumentsRequest(_documentService.Settings)
-            _documentService.Request.Proxy = _documentService.Proxy
-            content = _documentService.Request.Download(doc, extension)
+            _documentService.SetRequest(New Google.Documents.DocumentsRequest(_documentService.GetRequestSettings()))
+            _documentService.GetRequest().Proxy = _documentService.GetProxy()
+            content = _documentService.GetRequest().Download(doc, extension)
             DownloadToFile(content, filePath, doc)
 
             Return filePath
@@ -53,7 +53,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnTreeViewAfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs)
+    Private Sub OnTreeViewAfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs) Handles FileTree.AfterSelect
 
         Dim doc As Google.Documents.Document
         Dim selectedNode As TreeNode = e.Node
@@ -120,7 +120,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OpenSelectedDocument(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenSelectedDocument(ByVal sender As Object, ByVal e As System.EventArgs) Handles AboutMenuItem.Click
 
         If ItemList.SelectedItems.Count > 0 Then
 
@@ -137,7 +137,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnOpenSelectedDocumentClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenSelectedDocumentClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveButton.Click
 
         If ItemList.SelectedItems.Count > 0 Then
             Dim doc As Google.Documents.Document = TryCast(ItemList.SelectedItems(0).Tag, Google.Documents.Document)
@@ -146,7 +146,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnFilesDropped(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub OnFilesDropped(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ItemList.DragDrop
 
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
 
@@ -188,7 +188,7 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub AppendLog(ByVal message As String)
 
-        GetTextBox34.Text = GetTextBox34.Text & Now.ToString() & "" & message & ""
+        TextBox34.Text = TextBox34.Text & Now.ToString() & "" & message & ""
 
     End Sub
 
@@ -196,25 +196,25 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub SetProductTitle(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SetProductTitle(ByVal sender As Object, ByVal e As System.EventArgs) Handles ItemList.DragLeave
 
-        GetStatusLabel10.Text = Application.ProductName
+        StatusLabel10.Text = Application.ProductName
 
     End Sub
 
-    Private Sub OnDragEnterFiles(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub OnDragEnterFiles(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles ItemList.DragEnter
 
         If Not e.Data.GetDataPresent(DataFormats.FileDrop) Then
             e.Effect = DragDropEffects.None
         Else
             e.Effect = DragDropEffects.Copy
             Dim files As String() = CType(e.Data.GetData(DataFormats.FileDrop), String())
-            GetStatusLabel10.Text = "" & files.Count().ToString() & ""
+            StatusLabel10.Text = "" & files.Count().ToString() & ""
         End If
 
     End Sub
 
-    Private Sub OnListMouseDown(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub OnListMouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles ItemList.MouseDown
 
         If e.Button = MouseButtons.Left Then
 
@@ -254,7 +254,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub SetButtonsEnabledBySelection(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SetButtonsEnabledBySelection(ByVal sender As Object, ByVal e As System.EventArgs) Handles ItemList.SelectedIndexChanged
 
         If ItemList.SelectedItems.Count > 0 Then
             SaveButton.Enabled = True
@@ -264,13 +264,13 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnRefreshFolderClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnRefreshFolderClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitMenuItem.Click
 
         EditDocumentProperties()
 
     End Sub
 
-    Private Sub OnRenameMenuClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnRenameMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CopyMenuItem.Click
 
         ShowRenameDialog()
 
@@ -296,13 +296,13 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnRenameButtonClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnRenameButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SortMenuItem.Click
 
         ShowRenameDialog()
 
     End Sub
 
-    Private Sub OnTreeDocumentOpen(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnTreeDocumentOpen(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenButton.Click
 
         Dim x As Google.Documents.Document
 
@@ -313,7 +313,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnListDragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub OnListDragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles FileTree.DragOver
 
         Dim items As ListView.SelectedListViewItemCollection = CType(e.Data.GetData(GetType(System.Windows.Forms.ListView.SelectedListViewItemCollection)), ListView.SelectedListViewItemCollection)
 
@@ -327,7 +327,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnDropOntoTree(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub OnDropOntoTree(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles FileTree.DragDrop
 
         Dim targetNode As TreeNode
         Dim items As ListView.SelectedListViewItemCollection
@@ -349,12 +349,12 @@ Partial Public NotInheritable Class MainForm
 
                 Me.Cursor = Cursors.WaitCursor
 
-                _documentService.Request = New Google.Documents.DocumentsRequest(_documentService.Settings)
-                _documentService.Request.Proxy = _documentService.Proxy
+                _documentService.SetRequest(New Google.Documents.DocumentsRequest(_documentService.GetRequestSettings()))
+                _documentService.GetRequest().Proxy = _documentService.GetProxy()
 
                 For Each item In items
                     doc = CType(item.Tag, Google.Documents.Document)
-                    _documentService.Request.MoveDocumentTo(targetFolder, doc)
+                    _documentService.GetRequest().MoveDocumentTo(targetFolder, doc)
                     ' Items leave the list only when the target carries no Document. For a real
                     ' folder target the list is left as it is.
                     If IsNothing(targetFolder) Then
@@ -370,14 +370,14 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnShowSearchPanelClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnShowSearchPanelClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteMenuItem.Click
 
         ButtonPanel.Visible = True
         PathTextBox.Select()
 
     End Sub
 
-    Private Sub OnSearchClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSearchClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseButton.Click
 
         LoadFolderTab()
 
@@ -423,7 +423,7 @@ Partial Public NotInheritable Class MainForm
         resultList.SmallImageList = IconList
         resultList.LargeImageList = IconList
         resultList.FullRowSelect = True
-        resultList.ContextMenuStrip = ListContextMenu
+        resultList.ContextMenuStrip = ContextMenu20
 
         documentsGroup = New ListViewGroup("", "")
         spreadsheetGroup = New ListViewGroup("", "")
@@ -443,7 +443,7 @@ Partial Public NotInheritable Class MainForm
         ' Every search adds a new tab titled with the search text. Earlier result tabs are kept.
         Dim resultTab As New TabPage(PathTextBox.Text)
         resultTab.Controls.Add(resultList)
-        GetTabControl15.TabPages.Add(resultTab)
+        TabControl15.TabPages.Add(resultTab)
 
         query = New Google.GData.Documents.DocumentsListQuery
 
@@ -454,7 +454,7 @@ Partial Public NotInheritable Class MainForm
             query.Query = PathTextBox.Text
         End If
 
-        feed = _documentService.Service.Query(query)
+        feed = _documentService.GetService().Query(query)
 
         Dim entry As Google.GData.Documents.DocumentEntry
         Dim item As ListViewItem
@@ -469,7 +469,7 @@ Partial Public NotInheritable Class MainForm
             resultList.Items.Add(item)
         Next
 
-        GetTabControl15.SelectedTab = resultTab
+        TabControl15.SelectedTab = resultTab
 
         Me.Cursor = Cursors.Default
 
@@ -529,42 +529,42 @@ Partial Public NotInheritable Class MainForm
 
     End Function
 
-    Private Sub OnHideSearchPanelClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnHideSearchPanelClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles LogoBox.Click
 
         ButtonPanel.Visible = False
 
     End Sub
 
-    Private Sub UpdateContextMenuState(ByVal sender As Object, ByVal e As CancelEventArgs)
+    Private Sub UpdateContextMenuState(ByVal sender As Object, ByVal e As CancelEventArgs) Handles FolderContextMenu.Opening
 
         If Not IsNothing(FileTree.SelectedNode) Then
 
             If Not IsNothing(FileTree.SelectedNode.Tag) Then
-                FolderMenuItem.Enabled = True
+                FolderMenuItem3.Enabled = True
                 PropertiesItem.Enabled = True
-                GetMenuItem01.Enabled = True
-                GetMenuItem23.Enabled = True
-                GetMenuItem26.Enabled = True
-                FolderMenuItem2.Enabled = True
+                MenuItem01.Enabled = True
+                MenuItem23.Enabled = True
+                MenuItem26.Enabled = True
+                FolderMenuItem4.Enabled = True
             Else
-                FolderMenuItem.Enabled = False
+                FolderMenuItem3.Enabled = False
                 PropertiesItem.Enabled = False
-                GetMenuItem01.Enabled = False
-                GetMenuItem23.Enabled = False
-                GetMenuItem26.Enabled = False
-                FolderMenuItem2.Enabled = False
+                MenuItem01.Enabled = False
+                MenuItem23.Enabled = False
+                MenuItem26.Enabled = False
+                FolderMenuItem4.Enabled = False
             End If
 
         Else
 
             PropertiesItem.Enabled = False
-            GetMenuItem01.Enabled = False
+            MenuItem01.Enabled = False
 
         End If
 
     End Sub
 
-    Private Sub OnEditPropertiesClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnEditPropertiesClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReloadMenuItem.Click
 
         If ItemList.SelectedItems.Count > 0 Then
 
@@ -621,7 +621,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveMenuItem.Click
 
         Dim settings As New SettingsForm(_documentService)
         settings.ShowDialog()
@@ -629,7 +629,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnTrayIconDoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnTrayIconDoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenFolderItem.Click
 
         RestoreFromTray()
 
@@ -646,7 +646,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnExitClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnExitClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenMenuItem.Click
 
         Application.Exit()
 
@@ -658,7 +658,7 @@ Partial Public NotInheritable Class MainForm
     ''' </summary>
     Private Sub MinimizeToTray(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
-        If WindowState = FormWindowState.Minimized AndAlso SettingsStore.GetMinimizeToTray() Then
+        If WindowState = FormWindowState.Minimized AndAlso SettingsStore.GetSendToTray() Then
             Me.Visible = False
             ShowInTaskbar = False
             WindowState = FormWindowState.Minimized
@@ -671,26 +671,26 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnTrayIconMouseClick(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub OnTrayIconMouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles TrayIcon.MouseDoubleClick
 
         RestoreFromTray()
 
     End Sub
 
-    Private Sub OnHelpClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnHelpClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewFileItem.Click
 
         Dim helpUrl As String
         Dim service As New gExplore.com.velnemex.www.gExplore
         ' This reads the proxy from the current shared Request, so one must already be assigned.
         ' The web service is disposed before the returned URL is opened with its default handler.
-        service.Proxy = _documentService.Request.Proxy
+        service.Proxy = _documentService.GetRequest().Proxy
         helpUrl = service.GetHelpAndSupportURL()
         service.Dispose()
         Process.Start(helpUrl)
 
     End Sub
 
-    Private Sub OnDeleteClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnDeleteClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FolderMenuItem3.Click
 
         ' This assumes a node is selected; SelectedNode is read without a check.
         If Not IsNothing(FileTree.SelectedNode.Tag) Then
@@ -704,7 +704,7 @@ Partial Public NotInheritable Class MainForm
                 ' folder first and also assigns the fresh Request used here. The tree node is
                 ' removed only after the server delete returns, so a thrown call leaves the node
                 ' in place.
-                _documentService.Request.Delete(New Uri("" & folder.ResourceId), folder.ETag)
+                _documentService.GetRequest().Delete(New Uri("" & folder.ResourceId), folder.ETag)
                 FileTree.SelectedNode.Remove()
                 Me.Cursor = Cursors.Default
             End If
@@ -715,10 +715,10 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub DeleteFolderContents(ByVal folder As Google.Documents.Document)
 
-        _documentService.Request = New Google.Documents.DocumentsRequest(_documentService.Settings)
-        _documentService.Request.Proxy = _documentService.Proxy
+        _documentService.SetRequest(New Google.Documents.DocumentsRequest(_documentService.GetRequestSettings()))
+        _documentService.GetRequest().Proxy = _documentService.GetProxy()
 
-        Dim contents As Google.GData.Client.Feed(Of Google.Documents.Document) = _documentService.Request.GetFolderContent(folder)
+        Dim contents As Google.GData.Client.Feed(Of Google.Documents.Document) = _documentService.GetRequest().GetFolderContent(folder)
         Dim child As Google.Documents.Document
 
         ' Subfolders are handled depth first: a subfolder's own contents are deleted before the
@@ -731,18 +731,18 @@ Partial Public NotInheritable Class MainForm
                 ' while a delete is still in progress.
                 Application.DoEvents()
             End If
-            _documentService.Request.Delete(New Uri("" & child.ResourceId), child.ETag)
+            _documentService.GetRequest().Delete(New Uri("" & child.ResourceId), child.ETag)
         Next
 
     End Sub
 
-    Private Sub OnCreateMenuClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCreateMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SettingsItem.Click
 
         DeleteSelectedDocuments()
 
     End Sub
 
-    Private Sub OnSharingClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSharingClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FolderMenuItem4.Click
 
         Dim folder As Google.Documents.Document = TryCast(FileTree.SelectedNode.Tag, Google.Documents.Document)
         Dim exportForm As New ExportOptionsForm(_documentService, folder)
@@ -751,7 +751,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnNewFolderClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnNewFolderClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem03.Click
 
         If Not IsNothing(FileTree.SelectedNode) Then
 
@@ -785,13 +785,13 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnRefreshClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnRefreshClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem05.Click
 
         LoadDocumentTree()
 
     End Sub
 
-    Private Sub OnStarToggleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnStarToggleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem07.Click
 
         Dim doc As Google.Documents.Document
         Dim item As ListViewItem
@@ -806,7 +806,7 @@ Partial Public NotInheritable Class MainForm
                     ' Each selected item is flipped on its own, so a mixed selection swaps states.
                     ' A failure on one item is logged and the loop moves on to the next.
                     doc.DocumentEntry.IsStarred = Not doc.DocumentEntry.IsStarred
-                    _documentService.Service.Update(doc.AtomEntry)
+                    _documentService.GetService().Update(doc.AtomEntry)
                     RefreshListItem(doc, item)
                 Catch ex As Exception
                     Logger.WriteException(ex)

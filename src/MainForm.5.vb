@@ -7,7 +7,7 @@ Imports Google.Documents
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub OnFolderSelected(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFolderSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem06.Click
 
         ' With no node selected, the folder contents are loaded with Nothing.
         If Not IsNothing(FileTree.SelectedNode) Then
@@ -24,7 +24,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnDocumentActivated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnDocumentActivated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DetailsMenuItem.Click
 
         If (ItemList.SelectedItems.Count > 0) Then
 
@@ -65,7 +65,7 @@ Partial Public Class MainForm
     End Sub
 
 
-    Private Sub OnRenameDocument(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnRenameDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem01.Click
 
         If Not IsNothing(FileTree.SelectedNode) Then
 
@@ -103,7 +103,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub ShowDropStatus(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub ShowDropStatus(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles FileTree.DragOver
 
         ' Only drags that carry a ListView selection update the status text. Any other dragged
         ' data is ignored.
@@ -114,13 +114,13 @@ Partial Public Class MainForm
             ' Return the node at the tree view's client location.
             Dim targetNode As TreeNode = FileTree.GetNodeAt(FileTree.PointToClient(New Point(e.X, e.Y)))
 
-            GetStatusLabel10.Text = "Moving " + items.Count.ToString + " file(s) to " + targetNode.Text + "..."
+            StatusLabel10.Text = "Moving " + items.Count.ToString + " file(s) to " + targetNode.Text + "..."
 
         End If
 
     End Sub
 
-    Private Sub CopySelectedNames(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CopySelectedNames(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem12.Click
 
         Try
 
@@ -157,7 +157,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnDeleteMenuClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnDeleteMenuClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem14.Click
 
         Call Me.DeleteSelectedDocuments2()
 
@@ -188,7 +188,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnListKeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub OnListKeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PathTextBox.KeyDown
 
         If (e.KeyCode = Keys.Enter) Then
 
@@ -201,13 +201,13 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnTabRightClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnTabRightClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TabControl15.MouseUp
 
         If (e.Button = Windows.Forms.MouseButtons.Right) Then
 
-            For index As Integer = 0 To GetTabControl15.TabCount - 1
+            For index As Integer = 0 To TabControl15.TabCount - 1
 
-                Dim tabRect As Rectangle = GetTabControl15.GetTabRect(index)
+                Dim tabRect As Rectangle = TabControl15.GetTabRect(index)
 
                 If (tabRect.Contains(e.Location)) Then
 
@@ -215,8 +215,8 @@ Partial Public Class MainForm
                     ' is stored before the menu is shown so the close handler knows which page to
                     ' dispose.
                     If (index > 0) Then
-                        _currentTabPage = GetTabControl15.TabPages(index)
-                        GetContextMenu17.Show(GetTabControl15.TabPages(index), e.Location, ToolStripDropDownDirection.Default)
+                        _currentTabPage = TabControl15.TabPages(index)
+                        ContextMenu17.Show(TabControl15.TabPages(index), e.Location, ToolStripDropDownDirection.Default)
                     End If
 
                 End If
@@ -227,7 +227,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnCloseTabClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnCloseTabClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem18.Click
 
         ' This disposes the page recorded by the last right-click in OnTabRightClick. It depends
         ' on that handler having set _currentTabPage before this menu could open.
@@ -235,22 +235,22 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnCloseAllTabs(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnCloseAllTabs(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem19.Click
 
         ' Each pass disposes the page at index 1, because disposing a page removes it and the
         ' later pages shift down into that slot. The loop runs Count - 1 times, so only tab 0
         ' stays. For example, with 4 tabs it runs 3 times and each pass removes whatever page is
         ' second.
-        For index As Integer = 1 To GetTabControl15.TabPages.Count - 1
-            GetTabControl15.TabPages(1).Dispose()
+        For index As Integer = 1 To TabControl15.TabPages.Count - 1
+            TabControl15.TabPages(1).Dispose()
         Next index
 
     End Sub
 
-    Private Sub OnOpenSelectedItem(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenSelectedItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem21.Click
 
         ' This handler expects the first control on every tab page to be the ListView.
-        Dim listView As ListView = GetTabControl15.SelectedTab.Controls(0)
+        Dim listView As ListView = TabControl15.SelectedTab.Controls(0)
 
         If listView.SelectedItems.Count > 0 Then
 
@@ -272,7 +272,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnChangeSharing(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnChangeSharing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem22.Click
 
         If ItemList.SelectedItems.Count > 0 Then
 
@@ -300,7 +300,7 @@ Partial Public Class MainForm
 
     End Function
 
-    Private Sub OnChangeFolderSharing(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnChangeFolderSharing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem23.Click
 
         If Not IsNothing(FileTree.SelectedNode) Then
 
@@ -315,7 +315,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnViewItemPermissions(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnViewItemPermissions(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem24.Click
 
         If ItemList.SelectedItems.Count > 0 Then
 
@@ -328,7 +328,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnViewFolderPermissions(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnViewFolderPermissions(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem26.Click
 
         If (Not IsNothing(FileTree.SelectedNode)) Then
 
@@ -341,7 +341,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnOptionsClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnOptionsClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem29.Click
 
         Call Me.ShowOptionsDialog()
 
@@ -349,7 +349,7 @@ Partial Public Class MainForm
 
     Private Sub ShowAccountDialog()
 
-        Dim dialog As New PictureFolderForm(Me._documentService)
+        Dim dialog As New SettingsForm(Me._documentService)
         dialog.ShowDialog()
         dialog.Dispose()
 
@@ -357,46 +357,46 @@ Partial Public Class MainForm
 
     Private Sub ShowOptionsDialog()
 
-        Dim dialog As New ExportDialog(Me._documentService)
+        Dim dialog As New SettingsForm(Me._documentService)
         dialog.ShowDialog()
         dialog.Dispose()
 
     End Sub
 
-    Private Sub OnSynchronizeClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        KindleSender.Synchronize(Me, False, Me._documentService)
+    Private Sub OnSynchronizeClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtraMenuItem1.Click
+        KindleSender.CheckForUpdates(Me, False, Me._documentService)
     End Sub
 
-    Private Sub OnDecryptFileClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnDecryptFileClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtraMenuItem2.Click
         Dim decryptForm As New gExplore.DecryptFile
         decryptForm.ShowDialog()
         decryptForm.Dispose()
     End Sub
 
-    Private Sub OnToggleFolderPane(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnToggleFolderPane(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtraMenuItem3.Click
 
         ' The Checked value is read before it is flipped, so the pane's visibility and the check
         ' mark end up matching.
-        FolderPane.Visible = (Not FolderPaneMenuItem.Checked)
-        FolderPaneMenuItem.Checked = (Not FolderPaneMenuItem.Checked)
+        Panel33.Visible = (Not ExtraMenuItem3.Checked)
+        ExtraMenuItem3.Checked = (Not ExtraMenuItem3.Checked)
 
     End Sub
 
     Private Sub SetFolderPaneVisible(ByVal visible As Boolean)
 
-        FolderPane.Visible = visible
-        FolderPaneMenuItem.Checked = visible
+        Panel33.Visible = visible
+        ExtraMenuItem3.Checked = visible
 
     End Sub
 
-    Private Sub OnToggleGroups(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnToggleGroups(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem37.Click
 
-        ItemList.ShowGroups = Not GetMenuItem37.Checked
-        GetMenuItem37.Checked = (Not GetMenuItem37.Checked)
+        ItemList.ShowGroups = Not MenuItem37.Checked
+        MenuItem37.Checked = (Not MenuItem37.Checked)
 
     End Sub
 
-    Private Sub OnSelectAll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSelectAll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem40.Click
 
         For Each item As ListViewItem In ItemList.Items
             item.Selected = True
@@ -404,7 +404,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnDeselectAll(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnDeselectAll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem41.Click
 
         For Each item As ListViewItem In ItemList.Items
             item.Selected = False
@@ -412,44 +412,44 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnHideFolderPane(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnHideFolderPane(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox44.Click
         Me.SetFolderPaneVisible(False)
     End Sub
 
-    Private Sub OnResetStatusText(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnResetStatusText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileTree.DragLeave
 
-        GetStatusLabel10.Text = Application.ProductName
+        StatusLabel10.Text = Application.ProductName
 
     End Sub
 
-    Private Sub OnContextMenuOpening2(ByVal sender As System.Object, ByVal e As CancelEventArgs)
+    Private Sub OnContextMenuOpening2(ByVal sender As System.Object, ByVal e As CancelEventArgs) Handles ContextMenu20.Opening
 
-        Dim listView As ListView = GetTabControl15.SelectedTab.Controls(0)
+        Dim listView As ListView = TabControl15.SelectedTab.Controls(0)
 
         ' If the user clicked on a right-click and the listview has things selected...
 
         If listView.SelectedItems.Count > 0 Then
-            GetMenuItem21.Enabled = True
-            GetMenuItem46.Enabled = True
-            GetMenuItem47.Enabled = True
-            GetMenuItem48.Enabled = True
-            GetMenuItem50.Enabled = True
-            GetMenuItem52.Enabled = True
+            MenuItem21.Enabled = True
+            MenuItem46.Enabled = True
+            MenuItem47.Enabled = True
+            MenuItem48.Enabled = True
+            MenuItem50.Enabled = True
+            MenuItem52.Enabled = True
         Else
-            GetMenuItem21.Enabled = False
-            GetMenuItem46.Enabled = False
-            GetMenuItem47.Enabled = False
-            GetMenuItem48.Enabled = False
-            GetMenuItem50.Enabled = False
-            GetMenuItem52.Enabled = False
+            MenuItem21.Enabled = False
+            MenuItem46.Enabled = False
+            MenuItem47.Enabled = False
+            MenuItem48.Enabled = False
+            MenuItem50.Enabled = False
+            MenuItem52.Enabled = False
         End If
 
     End Sub
 
-    Private Sub OnViewSelectedDocument(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnViewSelectedDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem46.Click
 
         ' Get the currently selected tab
-        Dim listView As ListView = GetTabControl15.SelectedTab.Controls(0)
+        Dim listView As ListView = TabControl15.SelectedTab.Controls(0)
 
         If listView.SelectedItems.Count > 0 Then
 
@@ -467,10 +467,10 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnShareSelectedDocument(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnShareSelectedDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem47.Click
 
         ' Get the currently selected tab
-        Dim listView As ListView = GetTabControl15.SelectedTab.Controls(0)
+        Dim listView As ListView = TabControl15.SelectedTab.Controls(0)
 
 
         If listView.SelectedItems.Count > 0 Then
@@ -489,10 +489,10 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnPermissionsForSelected(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnPermissionsForSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem48.Click
 
         ' Get the currently selected tab
-        Dim listView As ListView = GetTabControl15.SelectedTab.Controls(0)
+        Dim listView As ListView = TabControl15.SelectedTab.Controls(0)
 
 
         If listView.SelectedItems.Count > 0 Then
@@ -512,10 +512,10 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnOpenSelectedDocument(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenSelectedDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem50.Click
 
         ' Get the currently selected tab
-        Dim listView As ListView = GetTabControl15.SelectedTab.Controls(0)
+        Dim listView As ListView = TabControl15.SelectedTab.Controls(0)
 
         If listView.SelectedItems.Count > 0 Then
 
@@ -554,10 +554,10 @@ Partial Public Class MainForm
 
     End Function
 
-    Private Sub OnDeleteListSelected(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnDeleteListSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem52.Click
 
         ' Get the currently selected tab
-        Dim listView As ListView = GetTabControl15.SelectedTab.Controls(0)
+        Dim listView As ListView = TabControl15.SelectedTab.Controls(0)
 
         If listView.SelectedItems.Count > 0 Then
 
@@ -582,7 +582,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnMoveToFolder(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnMoveToFolder(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem54.Click
 
         If ItemList.SelectedItems.Count > 0 Then
 
@@ -606,7 +606,7 @@ Partial Public Class MainForm
 
         ' Sending needs a sharing group in the settings. Without one, the user is offered the
         ' settings form instead.
-        If SettingsStore.GetSharingGroup() <> String.Empty Then
+        If SettingsStore.GetKindleEmail() <> String.Empty Then
 
 
             Dim list As New List(Of String)
@@ -627,7 +627,7 @@ Partial Public Class MainForm
 
             Try
                 MailSender.SendSupportMail(Me._documentService, list)
-                MsgBox("The selected file(s) were successfully submitted for sharing with " & SettingsStore.GetSharingGroup() & ".", MsgBoxStyle.Information)
+                MsgBox("The selected file(s) were successfully submitted for sharing with " & SettingsStore.GetKindleEmail() & ".", MsgBoxStyle.Information)
             Catch ex As Exception
                 Logger.WriteException(ex)
                 MsgBox("An error occurred while sharing the file(s)", MsgBoxStyle.Critical)
@@ -656,23 +656,23 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnDownloadDocument(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnDownloadDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem55.Click
 
         If ItemList.SelectedItems.Count > 0 Then
 
             Dim document As Google.Documents.Document = ItemList.SelectedItems(0).Tag
 
-            GetOpenFileDialog56.FileName = document.DocumentEntry.Title.Text
+            OpenFileDialog56.FileName = document.DocumentEntry.Title.Text
             ' Only an existing file can be chosen, so the upload always gets a readable path.
-            GetOpenFileDialog56.CheckFileExists = True
-            GetOpenFileDialog56.CheckPathExists = True
-            GetOpenFileDialog56.ShowReadOnly = False
-            GetOpenFileDialog56.Title = "Choose File"
-            GetOpenFileDialog56.Filter = "All Files|*.*"
+            OpenFileDialog56.CheckFileExists = True
+            OpenFileDialog56.CheckPathExists = True
+            OpenFileDialog56.ShowReadOnly = False
+            OpenFileDialog56.Title = "Choose File"
+            OpenFileDialog56.Filter = "All Files|*.*"
 
-            If GetOpenFileDialog56.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If OpenFileDialog56.ShowDialog = Windows.Forms.DialogResult.OK Then
 
-                Me.UpdateDocumentContent(document.DocumentEntry, GetOpenFileDialog56.FileName)
+                Me.UpdateDocumentContent(document.DocumentEntry, OpenFileDialog56.FileName)
                 MsgBox("File successfully uploaded to the server", MsgBoxStyle.Information)
 
             End If
@@ -725,7 +725,7 @@ Partial Public Class MainForm
         Return updatedEntry
     End Function
 
-    Private Sub OnEditSelectedDocument(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnEditSelectedDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PropertiesItem.Click
 
         If Not IsNothing(FileTree.SelectedNode) Then
 
@@ -743,7 +743,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnContactUsClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnContactUsClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem30.Click, EmailPictureBox.Click
 
         Try
 
@@ -759,7 +759,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnShowCollaborators(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnShowCollaborators(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EmailFileMenuItem.Click
 
         If ItemList.SelectedItems.Count > 0 Then
 
@@ -782,7 +782,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnExportFolderListing(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnExportFolderListing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListMenuItem19.Click
 
         Dim defaultName As String = "Google_Docs_Files"
 
@@ -794,18 +794,18 @@ Partial Public Class MainForm
                 ' Set the default filename to the name of the selected folder.
                 defaultName = folder.Title
 
-                SaveFileDialog.Title = "Save As..."
-                SaveFileDialog.OverwritePrompt = True
-                SaveFileDialog.FileName = defaultName + ".txt"
-                SaveFileDialog.Filter = "Text Files|*.txt|CSV Files|*.csv"
-                SaveFileDialog.FilterIndex = 1
+                ExportDialog.Title = "Save As..."
+                ExportDialog.OverwritePrompt = True
+                ExportDialog.FileName = defaultName + ".txt"
+                ExportDialog.Filter = "Text Files|*.txt|CSV Files|*.csv"
+                ExportDialog.FilterIndex = 1
 
-                If SaveFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+                If ExportDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
 
                     Dim feed As Google.GData.Client.Feed(Of Google.Documents.Document) = Me._documentService.GetRequest().GetFolderContent(folder)
                     ' The chosen file is overwritten. OverwritePrompt has already asked the user
                     ' to confirm this.
-                    Dim writer As New StreamWriter(SaveFileDialog.FileName)
+                    Dim writer As New StreamWriter(ExportDialog.FileName)
                     For Each entry As Google.Documents.Document In feed.Entries
                         ' Each title goes on its own line, whichever of the two filters was
                         ' chosen.
@@ -814,7 +814,7 @@ Partial Public Class MainForm
                     writer.Dispose()
                     writer.Close()
 
-                    MsgBox("Directory list successfully written to " + SaveFileDialog.FileName + StringResolver.DecodeString(-1514390149), MsgBoxStyle.Information)
+                    MsgBox("Directory list successfully written to " + ExportDialog.FileName + StringResolver.DecodeString(-1514390149), MsgBoxStyle.Information)
 
                 End If
 
@@ -825,6 +825,12 @@ Partial Public Class MainForm
 
     Private Sub OnAccountClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.ShowAccountDialog()
+    End Sub
+
+    Private Sub OnAboutClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SortBySizeItem.Click
+        Dim aboutForm As New About
+        aboutForm.ShowDialog()
+        aboutForm.Dispose()
     End Sub
 
 End Class

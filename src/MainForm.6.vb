@@ -28,15 +28,15 @@ Partial Public NotInheritable Class MainForm
 
 #End Region
 
-   Private Sub OpenSelectedDocument2(sender As Object, e As EventArgs)
-      Dim lv As ListView = DirectCast(Me.GetTabControl15().SelectedTab.Controls(0), ListView)
+   Private Sub OpenSelectedDocument2(sender As Object, e As EventArgs) Handles EditLocallyMenuItem.Click
+      Dim lv As ListView = DirectCast(Me.TabControl15.SelectedTab.Controls(0), ListView)
       If lv.SelectedItems.Count > 0 Then
          Dim lvSelectedItem As ListViewItem
          lvSelectedItem = lv.SelectedItems(0)
 
          Dim doc As Document = TryCast(Me.ItemList().SelectedItems(0).Tag, Document)
          Dim initialHash As String, eventualHash As String
-         Dim fileName As String = Me._documentService.GetSaveAsFileName(doc, String.Empty)
+         Dim fileName As String = Me.DownloadDocument(doc, String.Empty)
 
          initialHash = CryptoHelper.Md5FileHash(fileName)
 
@@ -55,9 +55,9 @@ Partial Public NotInheritable Class MainForm
 
          If initialHash = eventualHash Then Return
 
-         If MsgBox("Do you want to uload this file?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "gExplorer") = MsgBoxResult.Yes Then
+         If MsgBox("Do you want to uload this file?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "gExplorer") = MsgBoxResult.Yes Then
             Dim folder As Document = TryCast(Me.FileTree().SelectedNode.Tag, Document)
-            Me._documentService.StartUpload(fileName, folder, fileName, AddressOf OnUploadCompleted, AddressOf OnUploadProgress, True)
+            Me._documentService.UploadFile(fileName, folder, fileName, AddressOf OnUploadCompleted, AddressOf OnUploadProgress, True)
             Me.TryDeleteRemoteEntry(doc.DocumentEntry)
             Me.LoadFolderContents(folder)
          End If

@@ -57,7 +57,7 @@ Public NotInheritable Class SendDocumentForm
             Next
 
             Try
-                MailSender.SendMail(Gateway, Gateway.GetGMailAccountToEmailFrom, SendToTextBox.Text, SubjectTextBox.Text, MessageTextBox.Text, FullPathsOfExportedDocuments)
+                MailSender.SendMail(Gateway, Gateway.GetUserName(), SendToTextBox.Text, SubjectTextBox.Text, MessageTextBox.Text, FullPathsOfExportedDocuments)
 
                 Cursor = Cursors.Default
                 MsgBox("Email Sent", MsgBoxStyle.Information)

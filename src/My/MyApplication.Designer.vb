@@ -13,7 +13,10 @@ Namespace My
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
         Protected Overrides Sub OnCreateMainForm()
-            Me.MainForm = My.Forms.Form1
+            Dim client As DocumentsClient = SignInForm.CreateClient()
+            ' Cancel in the sign-in dialog ends the program.
+            If client Is Nothing Then Environment.Exit(0)
+            Me.MainForm = New MainForm(client)
         End Sub
 
     End Class

@@ -181,4 +181,15 @@ Namespace com.velnemex.www
         End Property
     End Class
     
+    ''' <summary>
+    ''' The handlers the proxy's Completed events are declared with.
+    ''' </summary>
+    Public Delegate Sub GetContactUsURLCompletedEventHandler(ByVal sender As Object, ByVal e As GetContactUsURLCompletedEventArgs)
+    Public Delegate Sub GetCurrentVersionCompletedEventHandler(ByVal sender As Object, ByVal e As GetCurrentVersionCompletedEventArgs)
+    Public Delegate Sub GetFaceBookURLCompletedEventHandler(ByVal sender As Object, ByVal e As GetFaceBookURLCompletedEventArgs)
+    Public Delegate Sub GetgExploreDownloadURLCompletedEventHandler(ByVal sender As Object, ByVal e As GetgExploreDownloadURLCompletedEventArgs)
+    Public Delegate Sub GetHelpAndSupportURLCompletedEventHandler(ByVal sender As Object, ByVal e As GetHelpAndSupportURLCompletedEventArgs)
+    Public Delegate Sub GetKindleHelpURLCompletedEventHandler(ByVal sender As Object, ByVal e As GetKindleHelpURLCompletedEventArgs)
+    Public Delegate Sub GetReleaseNotesURLCompletedEventHandler(ByVal sender As Object, ByVal e As GetReleaseNotesURLCompletedEventArgs)
+    
 End Namespace

@@ -1,0 +1,4 @@
+' Skeleton: finished by the issue that names its job.
+Public Class Proxy
+    Inherits Form
+End Class

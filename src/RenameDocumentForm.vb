@@ -1,0 +1,6 @@
+' Skeleton: finished by the issue that names its job.
+Public Class RenameDocumentForm
+    Inherits Form
+    Public Sub New(ByVal client As DocumentsClient, ByVal doc As Google.Documents.Document, ByVal isItem As Boolean)
+    End Sub
+End Class

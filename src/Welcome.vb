@@ -1,0 +1,4 @@
+' Skeleton: finished by the issue that names its job.
+Public Class Welcome
+    Inherits Form
+End Class
