@@ -69,6 +69,8 @@ Public Module TestHost
     End Sub
 
     Private Sub AnswerModalWindow(ByVal sender As Object, ByVal e As EventArgs)
+        ' Mono shows a reused window (a file dialog) again: it is answered anew once it is shown again.
+        answered.RemoveWhere(Function(f) Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If f.Modal AndAlso f.Visible AndAlso Not answered.Contains(f) Then
                 If answers.Count = 0 Then
@@ -80,7 +82,9 @@ Public Module TestHost
                 Else
                     answered.Add(f)
                     Shown.Add(TextOf(f))
-                    answers.Dequeue()(f)
+                    ' Run after this tick, so that a window the answer opens is answered too.
+                    Dim handler As Action(Of Form) = answers.Dequeue()
+                    marshal.BeginInvoke(New MethodInvoker(Sub() handler(f)))
                 End If
                 waitingSince = Date.MaxValue
                 Return
