@@ -672,8 +672,13 @@ Partial Public Class MainForm
 
             If OpenFileDialog56.ShowDialog = Windows.Forms.DialogResult.OK Then
 
-                Me.UpdateDocumentContent(document.DocumentEntry, OpenFileDialog56.FileName)
-                MsgBox("File successfully uploaded to the server", MsgBoxStyle.Information)
+                Try
+                    Me.UpdateDocumentContent(document.DocumentEntry, OpenFileDialog56.FileName)
+                    MsgBox("File successfully uploaded to the server", MsgBoxStyle.Information)
+                Catch ex As Exception
+                    Logger.WriteException(ex)
+                    MsgBox(ex.Message, MsgBoxStyle.Critical)
+                End Try
 
             End If
 
