@@ -55,7 +55,7 @@ Partial Public NotInheritable Class MainForm
 
          If initialHash = eventualHash Then Return
 
-         If MsgBox("Do you want to uload this file?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "gExplorer") = MsgBoxResult.Yes Then
+         If MsgBox("Do you want to upload this file?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "gExplorer") = MsgBoxResult.Yes Then
             Dim folder As Document = TryCast(Me.FileTree().SelectedNode.Tag, Document)
             Me._documentService.UploadFile(fileName, folder, fileName, AddressOf OnUploadCompleted, AddressOf OnUploadProgress, True)
             Me.TryDeleteRemoteEntry(doc.DocumentEntry)
