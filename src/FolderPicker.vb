@@ -36,13 +36,7 @@ Public NotInheritable Class FolderPicker
                       ByVal e As System.EventArgs) Handles OK_Button.Click
 
         If canMultipleChoose Then
-            ' Only top-level nodes are walked, so a ticked node nested under a folder is not
-            ' collected.
-            For Each node As TreeNode In FoldersTreeView.Nodes
-                If node.Checked Then
-                    folders.Add(TryCast(node.Tag, Document))
-                End If
-            Next
+            AddCheckedNodes(FoldersTreeView.Nodes)
             DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
             Return
@@ -68,6 +62,15 @@ Public NotInheritable Class FolderPicker
         Else
             MsgBox("Путь не выбран.", MsgBoxStyle.Critical)
         End If
+    End Sub
+
+    Private Sub AddCheckedNodes(ByVal nodes As TreeNodeCollection)
+        For Each node As TreeNode In nodes
+            If node.Checked Then
+                folders.Add(TryCast(node.Tag, Document))
+            End If
+            AddCheckedNodes(node.Nodes)
+        Next
     End Sub
 
     Private Sub Cancel_Click(ByVal sender As System.Object, _
