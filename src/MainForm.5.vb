@@ -290,7 +290,7 @@ Partial Public Class MainForm
         ' New Boolean starts as False, so the result is True only when the dialog returns OK.
         Dim result As New Boolean
 
-        Dim dialog As New ShareDialog(Me._documentService, document, True)
+        Dim dialog As New ShareDialog(Me._documentService, document, isItem)
         If dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             result = True
         End If
