@@ -481,9 +481,7 @@ Partial Public Class MainForm
             ' Now get a handle to the selected listviewitem's document.
             Dim entry As Google.GData.Documents.DocumentEntry = item.Tag
             Dim document As Google.Documents.Document = Me._documentService.GetDocument(entry.ResourceId)
-            If Me.ShowSharingDialog(document, True) Then
-                Me.RefreshListItem(document, item)
-            End If
+            Me.ShowSharingDialog(document, True)
 
         End If
 
