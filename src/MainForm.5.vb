@@ -290,7 +290,7 @@ Partial Public Class MainForm
         ' New Boolean starts as False, so the result is True only when the dialog returns OK.
         Dim result As New Boolean
 
-        Dim dialog As New ShareDialog(Me._documentService, document, True)
+        Dim dialog As New ShareDialog(Me._documentService, document, isItem)
         If dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             result = True
         End If
@@ -481,9 +481,7 @@ Partial Public Class MainForm
             ' Now get a handle to the selected listviewitem's document.
             Dim entry As Google.GData.Documents.DocumentEntry = item.Tag
             Dim document As Google.Documents.Document = Me._documentService.GetDocument(entry.ResourceId)
-            If Me.ShowSharingDialog(document, True) Then
-                Me.RefreshListItem(document, item)
-            End If
+            Me.ShowSharingDialog(document, True)
 
         End If
 
