@@ -98,7 +98,7 @@ Friend NotInheritable Class CryptoHelper
         Catch
         End Try
 
-        Dim ut = System.Text.Encoding.ASCII.GetString(BM2)
+        Dim ut = System.Text.Encoding.ASCII.GetString(BM2).TrimEnd(ChrW(0))
         Return StripMarkers(ut)
 
     End Function
