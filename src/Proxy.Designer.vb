@@ -17,7 +17,7 @@ Partial Class Proxy
         Me.AddressBox.Size = New System.Drawing.Size(220, 20)
         Me.NoteLabel.Location = New System.Drawing.Point(12, 40)
         Me.NoteLabel.Size = New System.Drawing.Size(316, 20)
-        Me.NoteLabel.Text = "For example http://proxy:8080. Leave empty for no proxy."
+        Me.NoteLabel.Text = "e.g. http://proxy:8080 (empty: no proxy)"
         Me.OkButton.Location = New System.Drawing.Point(172, 65)
         Me.OkButton.Size = New System.Drawing.Size(75, 23)
         Me.OkButton.Text = "&OK"
