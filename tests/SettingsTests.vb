@@ -154,7 +154,11 @@ Public Class SettingsTests
         OnUi(Sub()
                  NewStore()
                  Dim form As MainForm = OpenMainForm()
-                 Assert.Throws(Of UriFormatException)(Sub() form.NewFileItem.PerformClick())
+                 Dim helpError As Exception = Assert.Throws(Of UriFormatException)(Sub() form.NewFileItem.PerformClick())
+                 Dim unhandled As New Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs(True, helpError)
+                 Answer(Reply(DialogResult.OK))
+                 Invoke(New Global.gExplore.My.MyApplication(), "MyApplication_UnhandledException", Nothing, unhandled)
+                 Assert.False(unhandled.ExitApplication)
 
                  Answer(Reply(DialogResult.OK), Reply(DialogResult.OK),
                         Sub(f) Later(f, Sub()
@@ -167,7 +171,7 @@ Public Class SettingsTests
                  Invoke(form.EmailPictureBox, "OnClick", EventArgs.Empty)
                  form.SaveMenuItem.PerformClick()
                  Dim contact As String = "An error occured while redirecting to the Contact Us page"
-                 Assert.Equal({contact, contact, "gExplore Settings", "Could not retrieve the Kindle Help URL."}, Shown)
+                 Assert.Equal({helpError.Message, contact, contact, "gExplore Settings", "Could not retrieve the Kindle Help URL."}, Shown)
                  Assert.True(form.Visible)
                  form.Close()
              End Sub)
