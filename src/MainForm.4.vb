@@ -774,6 +774,7 @@ Partial Public NotInheritable Class MainForm
                 FileTree.SelectedNode.Expand()
 
             End If
+            dialog.Dispose()
 
         Else
 
