@@ -670,13 +670,8 @@ Partial Public Class MainForm
 
             If OpenFileDialog56.ShowDialog = Windows.Forms.DialogResult.OK Then
 
-                Try
-                    Me.UpdateDocumentContent(document.DocumentEntry, OpenFileDialog56.FileName)
-                    MsgBox("File successfully uploaded to the server", MsgBoxStyle.Information)
-                Catch ex As Exception
-                    Logger.WriteException(ex)
-                    MsgBox(ex.Message, MsgBoxStyle.Critical)
-                End Try
+                Me.UpdateDocumentContent(document.DocumentEntry, OpenFileDialog56.FileName)
+                MsgBox("File successfully uploaded to the server", MsgBoxStyle.Information)
 
             End If
 
