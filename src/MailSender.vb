@@ -20,9 +20,14 @@ Public NotInheritable Class MailSender
                 Next
             End If
 
-            Using smtp As SmtpClient = CreateSmtpClient(client)
-                smtp.Send(message)
-            End Using
+            ' Mono's MailMessage keeps the attached files open; they are released here.
+            Try
+                Using smtp As SmtpClient = CreateSmtpClient(client)
+                    smtp.Send(message)
+                End Using
+            Finally
+                message.Attachments.Dispose()
+            End Try
         End Using
     End Sub
 
