@@ -23,7 +23,7 @@ Public NotInheritable Class SettingsForm
         ' "@" is refused and the Kindle tab is brought forward.
         If KindleEmailBox.Text.Contains("@") Then
 
-            MsgBox("Enter only the name before @kindle.com.", MsgBoxStyle.Critical, Nothing)
+            MsgBox("Email address cannot be a number.", MsgBoxStyle.Critical, Nothing)
             SettingsTabs.SelectedIndex = 1
             KindleEmailBox.SelectAll()
 
