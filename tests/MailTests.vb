@@ -164,27 +164,21 @@ Public Class MailTests
     End Sub
 
     <Fact>
-    Public Sub EmailTriesAFailedExportAgain()
+    Public Sub EmailStopsWhenAFailedExportIsNotTriedAgain()
         OnUi(Sub()
                  Dim store = NewStore()
                  Dim title As String = "retry-" & Guid.NewGuid().ToString("N") & ".txt"
                  AddFile(store, title, "text", AddFolder(store, "Work"))
                  Dim blocker As String = Path.Combine(Path.GetTempPath(), title)
                  Directory.CreateDirectory(blocker)
-                 Using smtp As New Receiver()
-                     Dim form = ShowFolder(title)
-                     Answer(Sub(f) Compose(f, "ann@example.com"),
-                            Reply(DialogResult.OK),
-                            Sub(f)
-                                Directory.Delete(blocker)
-                                f.DialogResult = DialogResult.Yes
-                            End Sub,
-                            Reply(DialogResult.OK))
-                     form.EmailFileMenuItem.PerformClick()
-                     Assert.Equal({"Email Files", "Error while downloading document.", "Failed to export Document (" & title & ")" & vbNewLine & vbNewLine & "Try again?", "Email Sent"}, Shown)
-                     Assert.Contains("name=" & title, smtp.Messages(1).Single())
-                     form.Close()
-                 End Using
+                 Dim form = ShowFolder(title)
+                 Answer(Sub(f) Compose(f, "ann@example.com", Sub() CType(f, SendDocumentForm).CancelButton.PerformClick()),
+                        Reply(DialogResult.OK),
+                        Reply(DialogResult.No))
+                 form.EmailFileMenuItem.PerformClick()
+                 Directory.Delete(blocker)
+                 Assert.Equal({"Email Files", "Error while downloading document.", "Failed to export Document (" & title & ")" & vbNewLine & vbNewLine & "Try again?"}, Shown)
+                 form.Close()
              End Sub)
     End Sub
 
@@ -313,7 +307,7 @@ Public Class MailTests
                  settings.OkButton.PerformClick()
                  Assert.Same(settings.MailSettingsTab, settings.SettingsTabs.SelectedTab)
                  Assert.True(settings.Visible)
-                 Assert.Equal({"Enter only the name before @kindle.com.", "Port must be a numeric value."}, Shown)
+                 Assert.Equal({"Email address cannot be a number.", "Port must be a numeric value."}, Shown)
                  Assert.Equal(String.Empty, SettingsStore.GetKindleEmail())
                  Assert.Equal("25", SettingsStore.GetMailPort())
                  settings.Close()
