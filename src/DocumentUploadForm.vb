@@ -14,7 +14,7 @@ Public NotInheritable Class DocumentUploadForm
         Me.client = client
         Me.folder = folder
         If folder IsNot Nothing Then destinations.Add(folder)
-        ShowDestinations()
+        ShowDestinations(DestinationList, destinations)
     End Sub
 
     ''' <summary>
@@ -24,25 +24,33 @@ Public NotInheritable Class DocumentUploadForm
         Return destinations
     End Function
 
-    Private Sub ShowDestinations()
-        DestinationList.Items.Clear()
+    Friend Shared Sub ShowDestinations(ByVal list As ListBox, ByVal destinations As List(Of Document))
+        list.Items.Clear()
         For Each d As Document In destinations
-            DestinationList.Items.Add(d.Title)
+            list.Items.Add(d.Title)
         Next
-        If destinations.Count = 0 Then DestinationList.Items.Add("(top level)")
+        If destinations.Count = 0 Then list.Items.Add("(top level)")
     End Sub
+
+    ''' <summary>
+    ''' The collections ticked in FolderPicker, the shown folder first; the current ones when none is.
+    ''' </summary>
+    Friend Shared Function ChooseDestinations(ByVal client As DocumentsClient, ByVal folder As Document, ByVal current As List(Of Document)) As List(Of Document)
+        Using picker As New FolderPicker(client, True, False)
+            If picker.ShowDialog() = System.Windows.Forms.DialogResult.OK AndAlso picker.GetSelectedDocuments().Count > 0 Then
+                Return picker.GetSelectedDocuments().OrderBy(Function(d) If(folder IsNot Nothing AndAlso d.ResourceId = folder.ResourceId, 0, 1)).ToList()
+            End If
+        End Using
+        Return current
+    End Function
 
     Private Sub AddButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddButton.Click
         If OpenDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then FilesList.Items.AddRange(OpenDialog.FileNames)
     End Sub
 
     Private Sub ChangeButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeButton.Click
-        Using picker As New FolderPicker(client, True, False)
-            If picker.ShowDialog() = System.Windows.Forms.DialogResult.OK AndAlso picker.GetSelectedDocuments().Count > 0 Then
-                destinations = picker.GetSelectedDocuments().OrderBy(Function(d) If(folder IsNot Nothing AndAlso d.ResourceId = folder.ResourceId, 0, 1)).ToList()
-                ShowDestinations()
-            End If
-        End Using
+        destinations = ChooseDestinations(client, folder, destinations)
+        ShowDestinations(DestinationList, destinations)
     End Sub
 
     Private Sub OkButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
@@ -64,7 +72,7 @@ Public NotInheritable Class DocumentUploadForm
         Me.Close()
     End Sub
 
-    Private Sub OnUploadCompleted(ByVal sender As Object, ByVal e As Google.GData.Client.AsyncOperationCompletedEventArgs)
+    Friend Shared Sub OnUploadCompleted(ByVal sender As Object, ByVal e As Google.GData.Client.AsyncOperationCompletedEventArgs)
         If e.Error IsNot Nothing Then MsgBox("Could not upload " & CStr(e.UserState) & ": " & e.Error.Message, MsgBoxStyle.Critical)
     End Sub
 

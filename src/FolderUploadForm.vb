@@ -17,7 +17,7 @@ Public NotInheritable Class FolderUploadForm
         Me.folder = folder
         Me.mainForm = mainForm
         If folder IsNot Nothing Then destinations.Add(folder)
-        ShowDestinations()
+        DocumentUploadForm.ShowDestinations(DestinationList, destinations)
     End Sub
 
     ''' <summary>
@@ -27,25 +27,13 @@ Public NotInheritable Class FolderUploadForm
         Return destinations
     End Function
 
-    Private Sub ShowDestinations()
-        DestinationList.Items.Clear()
-        For Each d As Document In destinations
-            DestinationList.Items.Add(d.Title)
-        Next
-        If destinations.Count = 0 Then DestinationList.Items.Add("(top level)")
-    End Sub
-
     Private Sub BrowseButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrowseButton.Click
         If BrowseDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then PathBox.Text = BrowseDialog.SelectedPath
     End Sub
 
     Private Sub ChangeButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeButton.Click
-        Using picker As New FolderPicker(client, True, False)
-            If picker.ShowDialog() = System.Windows.Forms.DialogResult.OK AndAlso picker.GetSelectedDocuments().Count > 0 Then
-                destinations = picker.GetSelectedDocuments().OrderBy(Function(d) If(folder IsNot Nothing AndAlso d.ResourceId = folder.ResourceId, 0, 1)).ToList()
-                ShowDestinations()
-            End If
-        End Using
+        destinations = DocumentUploadForm.ChooseDestinations(client, folder, destinations)
+        DocumentUploadForm.ShowDestinations(DestinationList, destinations)
     End Sub
 
     Private Sub OkButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
@@ -80,15 +68,11 @@ Public NotInheritable Class FolderUploadForm
         If parent IsNot Nothing Then created = request.MoveDocumentTo(parent, created)
 
         For Each fileName As String In IO.Directory.GetFiles(localPath)
-            client.UploadFile(fileName, created, fileName, AddressOf OnUploadCompleted, Nothing, True)
+            client.UploadFile(fileName, created, fileName, AddressOf DocumentUploadForm.OnUploadCompleted, Nothing, True)
         Next
         For Each subfolder As String In IO.Directory.GetDirectories(localPath)
             UploadFolder(subfolder, created)
         Next
-    End Sub
-
-    Private Sub OnUploadCompleted(ByVal sender As Object, ByVal e As Google.GData.Client.AsyncOperationCompletedEventArgs)
-        If e.Error IsNot Nothing Then MsgBox("Could not upload " & CStr(e.UserState) & ": " & e.Error.Message, MsgBoxStyle.Critical)
     End Sub
 
 End Class
