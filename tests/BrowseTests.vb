@@ -5,14 +5,6 @@ Imports Google.Documents
 ''' </summary>
 Public Class BrowseTests
 
-    Private Shared Function Tree(ByVal form As MainForm) As TreeView
-        Return Field(Of TreeView)(form, "FileTree")
-    End Function
-
-    Private Shared Function List(ByVal form As MainForm) As ListView
-        Return Field(Of ListView)(form, "ItemList")
-    End Function
-
     <Fact>
     Public Sub SignInRefusesAnEmptyAddressThenRemembersTheAccount()
         OnUi(Sub()

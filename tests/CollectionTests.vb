@@ -2,10 +2,6 @@ Imports Google.Documents
 
 Public Class CollectionTests
 
-    Private Shared Function Tree(ByVal form As MainForm) As TreeView
-        Return Field(Of TreeView)(form, "FileTree")
-    End Function
-
     Private Shared Function Child(ByVal node As TreeNode, ByVal text As String) As TreeNode
         Return node.Nodes.Cast(Of TreeNode)().SingleOrDefault(Function(n) n.Text = text)
     End Function
@@ -151,7 +147,7 @@ Public Class CollectionTests
                  Dim b As Document = AddFolder(store, "B")
                  Dim file As Document = AddFile(store, "f.txt", "text", a)
                  Dim form As MainForm = OpenMainForm()
-                 Dim list As ListView = Field(Of ListView)(form, "ItemList")
+                 Dim list As ListView = TestHost.List(form)
                  Tree(form).SelectedNode = Child(Tree(form).Nodes(0), "A")
                  list.Items(0).Selected = True
                  Dim listed As String() = Nothing

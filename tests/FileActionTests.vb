@@ -8,14 +8,6 @@ Imports Google.Documents
 ''' </summary>
 Public Class FileActionTests
 
-    Private Shared Function Tree(ByVal form As MainForm) As TreeView
-        Return Field(Of TreeView)(form, "FileTree")
-    End Function
-
-    Private Shared Function List(ByVal form As MainForm) As ListView
-        Return Field(Of ListView)(form, "ItemList")
-    End Function
-
     Private Shared Function NodeOf(ByVal nodes As TreeNodeCollection, ByVal folder As Document) As TreeNode
         For Each node As TreeNode In nodes
             Dim doc As Document = TryCast(node.Tag, Document)

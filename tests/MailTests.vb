@@ -73,14 +73,14 @@ Public Class MailTests
     ''' <summary>The main window showing the first collection's files, the named ones selected.</summary>
     Private Function ShowFolder(ByVal ParamArray selected As String()) As MainForm
         Dim form As MainForm = OpenMainForm()
-        Dim tree As TreeView = Field(Of TreeView)(form, "FileTree")
+        Dim tree As TreeView = TestHost.Tree(form)
         tree.SelectedNode = tree.Nodes(0).Nodes(0)
         SelectFiles(form, selected)
         Return form
     End Function
 
     Private Sub SelectFiles(ByVal form As MainForm, ByVal ParamArray selected As String())
-        For Each item As ListViewItem In Field(Of ListView)(form, "ItemList").Items
+        For Each item As ListViewItem In List(form).Items
             item.Selected = selected.Contains(item.Text)
         Next
     End Sub

@@ -5,10 +5,10 @@ Public Class SharingTests
     ' The main window showing folder's files, with the item titled title selected.
     Private Shared Function ShowFolder(ByVal folder As String, Optional ByVal title As String = Nothing) As MainForm
         Dim form As MainForm = OpenMainForm()
-        Dim tree As TreeView = Field(Of TreeView)(form, "FileTree")
+        Dim tree As TreeView = TestHost.Tree(form)
         tree.SelectedNode = tree.Nodes(0).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = folder)
         If title IsNot Nothing Then
-            Field(Of ListView)(form, "ItemList").Items.Cast(Of ListViewItem)().First(Function(i) i.Text = title).Selected = True
+            List(form).Items.Cast(Of ListViewItem)().First(Function(i) i.Text = title).Selected = True
         End If
         Return form
     End Function
@@ -33,7 +33,7 @@ Public Class SharingTests
                  Dim team = AddFolder(store, "Team")
                  Dim plan = AddFile(store, "plan.txt", "the plan", team)
                  Dim form = ShowFolder("Team", "plan.txt")
-                 Dim item = Field(Of ListView)(form, "ItemList").SelectedItems(0)
+                 Dim item = List(form).SelectedItems(0)
                  Dim listed = item.Tag
 
                  Answer(Share("ann@example.com; bob@example.org", True))
@@ -41,7 +41,7 @@ Public Class SharingTests
                  Assert.Equal({UserName & " owner", "ann@example.com writer", "bob@example.org writer"}, AclOf(store, plan))
                  Assert.NotSame(listed, item.Tag)
 
-                 Dim node = Field(Of TreeView)(form, "FileTree").SelectedNode
+                 Dim node = Tree(form).SelectedNode
                  Dim treeTag = node.Tag
                  Answer(Share("cy@example.net", False))
                  form.MenuItem23.PerformClick()

@@ -166,6 +166,16 @@ Public Module TestHost
         Return store.MoveDocumentTo(folder, doc)
     End Function
 
+    ''' <summary>The main window's collections tree.</summary>
+    Public Function Tree(ByVal form As MainForm) As TreeView
+        Return Field(Of TreeView)(form, "FileTree")
+    End Function
+
+    ''' <summary>The main window's file list.</summary>
+    Public Function List(ByVal form As MainForm) As ListView
+        Return Field(Of ListView)(form, "ItemList")
+    End Function
+
     ''' <summary>The main window over the test's store, shown as the start shows it.</summary>
     Public Function OpenMainForm() As MainForm
         Dim form As New MainForm(New DocumentsClient(UserName, "secret"))

@@ -39,7 +39,7 @@ Public Class UploadTests
                  File.WriteAllText(notes, "hello")
                  File.WriteAllText(report, "%PDF")
                  Dim form As MainForm = OpenMainForm()
-                 Dim tree As TreeView = Field(Of TreeView)(form, "FileTree")
+                 Dim tree As TreeView = TestHost.Tree(form)
                  tree.SelectedNode = FindNode(tree.Nodes, "Work")
 
                  Answer(Steps(Sub(f)
@@ -64,7 +64,7 @@ Public Class UploadTests
                  Assert.Empty(Titles(fresh, other))
                  Dim kinds As Document.DocumentType() = fresh.GetFolderContent(inner).Entries.OrderBy(Function(d) d.Title).Select(Function(d) d.Type).ToArray()
                  Assert.Equal({Document.DocumentType.Document, Document.DocumentType.PDF}, kinds)
-                 Dim list As ListView = Field(Of ListView)(form, "ItemList")
+                 Dim list As ListView = TestHost.List(form)
                  Assert.Equal({"notes.txt", "report.pdf"}, list.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).OrderBy(Function(t) t).ToArray())
                  form.Close()
              End Sub)
@@ -101,7 +101,7 @@ Public Class UploadTests
                  File.WriteAllText(Path.Combine(trip, "plan.txt"), "day one")
                  File.WriteAllText(Path.Combine(trip, "Photos", "beach.jpg"), "jpg")
                  Dim form As MainForm = OpenMainForm()
-                 Dim tree As TreeView = Field(Of TreeView)(form, "FileTree")
+                 Dim tree As TreeView = TestHost.Tree(form)
                  tree.SelectedNode = FindNode(tree.Nodes, "Work")
 
                  Answer(Sub(f)
@@ -137,9 +137,9 @@ Public Class UploadTests
                  Dim missing As String = Path.Combine(local, "gone.txt")
                  File.WriteAllText(sheet, "a,b")
                  Dim form As MainForm = OpenMainForm()
-                 Dim tree As TreeView = Field(Of TreeView)(form, "FileTree")
+                 Dim tree As TreeView = TestHost.Tree(form)
                  tree.SelectedNode = FindNode(tree.Nodes, "Work")
-                 Dim list As ListView = Field(Of ListView)(form, "ItemList")
+                 Dim list As ListView = TestHost.List(form)
 
                  Answer(Reply(DialogResult.OK))
                  Invoke(list, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {sheet, missing}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
