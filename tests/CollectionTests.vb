@@ -15,11 +15,6 @@ Public Class CollectionTests
                End Sub
     End Function
 
-    ''' <summary>Runs answer after the timer's answer returns, so the modal windows it opens are answered too.</summary>
-    Private Shared Function Later(ByVal answer As Action(Of Form)) As Action(Of Form)
-        Return Sub(f As Form) f.BeginInvoke(Sub() answer(f))
-    End Function
-
     <Fact>
     Public Sub NewCollectionIsCreatedInsideTheSelectedOneOrAtTheTop()
         OnUi(Sub()
@@ -58,11 +53,11 @@ Public Class CollectionTests
         OnUi(Sub()
                  Dim store As DocumentsRequest = NewStore()
                  Dim form As MainForm = OpenMainForm()
-                 Answer(Later(Sub(f)
+                 Answer(Sub(f)
                             CType(f, CollectionNameDialog).NameBox.Text = "   "
                             CType(f, CollectionNameDialog).OkButton.PerformClick()
                             f.DialogResult = DialogResult.Cancel
-                        End Sub), Reply(DialogResult.OK))
+                        End Sub, Reply(DialogResult.OK))
                  form.MenuItem03.PerformClick()
                  Assert.Equal({"New collection", "Enter a name for the collection."}, Shown)
                  Assert.Empty(store.GetFolders().Entries)
@@ -126,10 +121,10 @@ Public Class CollectionTests
                  Directory.CreateDirectory(target)
                  Dim form As MainForm = OpenMainForm()
                  Tree(form).SelectedNode = Child(Tree(form).Nodes(0), "Work")
-                 Answer(Later(Sub(f)
+                 Answer(Sub(f)
                             CType(f, ExportOptionsForm).FolderBox.Text = target
                             CType(f, ExportOptionsForm).ExportButton.PerformClick()
-                        End Sub), Reply(DialogResult.OK))
+                        End Sub, Reply(DialogResult.OK))
                  form.FolderMenuItem4.PerformClick()
                  Assert.Equal("alpha", File.ReadAllText(Path.Combine(target, "a.txt")))
                  Assert.Equal("beta", File.ReadAllText(Path.Combine(target, "b.txt")))
@@ -151,14 +146,14 @@ Public Class CollectionTests
                  Tree(form).SelectedNode = Child(Tree(form).Nodes(0), "A")
                  list.Items(0).Selected = True
                  Dim listed As String() = Nothing
-                 Answer(Later(Sub(f)
+                 Answer(Sub(f)
                             Dim d As DocumentPropertiesDialog = CType(f, DocumentPropertiesDialog)
                             listed = d.FoldersList.Items.Cast(Of Document)().Select(Function(x) x.Title).ToArray()
                             d.AddButton.PerformClick()
                             d.FoldersList.SelectedIndex = 0
                             d.RemoveButton.PerformClick()
                             d.OkButton.PerformClick()
-                        End Sub), Pick("B"))
+                        End Sub, Pick("B"))
                  form.DetailsMenuItem.PerformClick()
                  Assert.Equal({"A"}, listed)
                  Assert.Equal({b.Self}, store.Retrieve(file.ResourceId).ParentFolders)
@@ -177,12 +172,12 @@ Public Class CollectionTests
                  Dim form As MainForm = OpenMainForm()
                  Tree(form).SelectedNode = Child(Tree(form).Nodes(0), "C")
                  Dim listed As Integer = -1
-                 Answer(Later(Sub(f)
+                 Answer(Sub(f)
                             Dim d As DocumentPropertiesDialog = CType(f, DocumentPropertiesDialog)
                             listed = d.FoldersList.Items.Count
                             d.AddButton.PerformClick()
                             d.OkButton.PerformClick()
-                        End Sub), Pick("A"))
+                        End Sub, Pick("A"))
                  form.PropertiesItem.PerformClick()
                  Assert.Equal(0, listed)
                  Assert.Equal({a.Self}, store.Retrieve(c.ResourceId).ParentFolders)

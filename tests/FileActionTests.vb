@@ -219,13 +219,10 @@ Public Class FileActionTests
                  Dim form = OpenMainForm()
                  ShowFolder(form, folder)
                  SelectFiles(form, "old.txt")
-                 ' The refusal is a message box over the dialog: click OK once this answer has returned.
                  Answer(Sub(f)
                             CType(f, RenameDocumentForm).TitleBox.Text = "  "
-                            f.BeginInvoke(New MethodInvoker(Sub()
-                                                                CType(f, RenameDocumentForm).OkButton.PerformClick()
-                                                                f.DialogResult = DialogResult.Cancel
-                                                            End Sub))
+                            CType(f, RenameDocumentForm).OkButton.PerformClick()
+                            f.DialogResult = DialogResult.Cancel
                         End Sub, Reply(DialogResult.OK))
                  form.ReloadMenuItem.PerformClick()
                  Assert.Equal("The title cannot be empty.", Shown.Last())

@@ -90,23 +90,14 @@ Public Class MailTests
         Return item.Enabled
     End Function
 
-    ''' <summary>
-    ''' Runs action after the answer handler returns, so the windows it opens are answered too.
-    ''' </summary>
-    Private Sub Later(ByVal f As Form, ByVal action As Action)
-        f.BeginInvoke(action)
-    End Sub
-
     ''' <summary>Fills in the e-mail form and clicks Send, then runs after.</summary>
     Private Sub Compose(ByVal f As Form, ByVal recipients As String, Optional ByVal after As Action = Nothing)
         Dim send As SendDocumentForm = CType(f, SendDocumentForm)
         send.SendToTextBox.Text = recipients
         send.SubjectTextBox.Text = "Reports"
         send.MessageTextBox.Text = "Both files."
-        Later(f, Sub()
-                     send.OkButton.PerformClick()
-                     If after IsNot Nothing Then after()
-                 End Sub)
+        send.OkButton.PerformClick()
+        If after IsNot Nothing Then after()
     End Sub
 
     <Fact>
@@ -152,9 +143,9 @@ Public Class MailTests
                  Dim form = ShowFolder("mail-refused.txt")
                  Dim stillOpen As Boolean
                  Answer(Sub(f) Compose(f, "ann@example.com, not an address", Sub()
-                                                                                  stillOpen = f.Visible
-                                                                                  f.DialogResult = DialogResult.Cancel
-                                                                              End Sub), Reply(DialogResult.OK))
+                                                                                 stillOpen = f.Visible
+                                                                                 f.DialogResult = DialogResult.Cancel
+                                                                             End Sub), Reply(DialogResult.OK))
                  form.EmailFileMenuItem.PerformClick()
                  Assert.Equal({"Email Files", "Give at least one valid email address to send to."}, Shown)
                  Assert.True(stillOpen)
@@ -193,9 +184,9 @@ Public Class MailTests
                  SettingsStore.SetMailPort(CStr(Receiver.FreePort()))
                  Dim stillOpen As Boolean
                  Answer(Sub(f) Compose(f, "ann@example.com", Sub()
-                                                                  stillOpen = f.Visible
-                                                                  f.DialogResult = DialogResult.Cancel
-                                                              End Sub), Reply(DialogResult.OK))
+                                                                 stillOpen = f.Visible
+                                                                 f.DialogResult = DialogResult.Cancel
+                                                             End Sub), Reply(DialogResult.OK))
                  form.EmailFileMenuItem.PerformClick()
                  Assert.Equal({"Email Files", "Sending Email Failed"}, Shown)
                  Assert.True(stillOpen)
@@ -275,10 +266,8 @@ Public Class MailTests
                                 settings.UseSslCheckBox.Checked = False
                                 settings.RequiresAuthCheckBox.Checked = False
                                 settings.SettingsTabs.SelectedTab = settings.MailSettingsTab
-                                Later(f, Sub()
-                                             settings.TestMailButton.PerformClick()
-                                             settings.DialogResult = DialogResult.Cancel
-                                         End Sub)
+                                settings.TestMailButton.PerformClick()
+                                settings.DialogResult = DialogResult.Cancel
                             End Sub, Reply(DialogResult.Yes), Reply(DialogResult.OK))
                      form.MenuItem29.PerformClick()
                      Assert.Equal(New Object() {True, True, "127.0.0.1", CStr(smtp.Port), True, True, "mailer", "pw"}, kept)

@@ -7,11 +7,6 @@ Public Class SettingsTests
 
     Private Const Failed As String = "Could not check for updates"
 
-    ''' <summary>Runs action from the window's own loop, once the answer that called this has returned.</summary>
-    Private Shared Sub Later(ByVal f As Form, ByVal action As MethodInvoker)
-        f.BeginInvoke(action)
-    End Sub
-
     Private Declare Function XInternAtom Lib "libX11" (ByVal display As IntPtr, ByVal name As String, ByVal onlyIfExists As Boolean) As IntPtr
     Private Declare Function XChangeProperty Lib "libX11" (ByVal display As IntPtr, ByVal window As IntPtr, ByVal prop As IntPtr, ByVal type As IntPtr, ByVal format As Integer, ByVal mode As Integer, ByRef data As IntPtr, ByVal count As Integer) As Integer
     Private Declare Function XDeleteProperty Lib "libX11" (ByVal display As IntPtr, ByVal window As IntPtr, ByVal prop As IntPtr) As Integer
@@ -57,12 +52,12 @@ Public Class SettingsTests
                  Assert.False(SettingsStore.GetEnableWeeklyUpdateChecks())
 
                  Dim shownAgain As Boolean() = Nothing
-                 Answer(Sub(f) Later(f, Sub()
-                                            Dim s As SettingsForm = CType(f, SettingsForm)
-                                            shownAgain = {s.SendToTrayCheckBox.Checked, s.EnableWeeklyChecksCheckBox.Checked}
-                                            s.ClearCredentialsButton.PerformClick()
-                                            s.CancelButton.PerformClick()
-                                        End Sub),
+                 Answer(Sub(f)
+                            Dim s As SettingsForm = CType(f, SettingsForm)
+                            shownAgain = {s.SendToTrayCheckBox.Checked, s.EnableWeeklyChecksCheckBox.Checked}
+                            s.ClearCredentialsButton.PerformClick()
+                            s.CancelButton.PerformClick()
+                        End Sub,
                         Reply(DialogResult.OK))
                  form.MenuItem29.PerformClick()
                  Assert.Equal({True, False}, shownAgain)
@@ -81,10 +76,10 @@ Public Class SettingsTests
         OnUi(Sub()
                  NewStore()
                  Dim form As MainForm = OpenMainForm()
-                 Answer(Sub(f) Later(f, Sub()
-                                            CType(f, SettingsForm).ProxyButton.PerformClick()
-                                            CType(f, SettingsForm).CancelButton.PerformClick()
-                                        End Sub),
+                 Answer(Sub(f)
+                            CType(f, SettingsForm).ProxyButton.PerformClick()
+                            CType(f, SettingsForm).CancelButton.PerformClick()
+                        End Sub,
                         Sub(f)
                             CType(f, Proxy).AddressBox.Text = "http://127.0.0.1:3128"
                             CType(f, Proxy).OkButton.PerformClick()
@@ -106,12 +101,12 @@ Public Class SettingsTests
         OnUi(Sub()
                  NewStore()
                  Dim stillOpen As Boolean = False
-                 Answer(Sub(f) Later(f, Sub()
-                                            CType(f, Proxy).AddressBox.Text = "http://no such host"
-                                            CType(f, Proxy).OkButton.PerformClick()
-                                            stillOpen = f.Visible
-                                            CType(f, Proxy).CancelButton.PerformClick()
-                                        End Sub),
+                 Answer(Sub(f)
+                            CType(f, Proxy).AddressBox.Text = "http://no such host"
+                            CType(f, Proxy).OkButton.PerformClick()
+                            stillOpen = f.Visible
+                            CType(f, Proxy).CancelButton.PerformClick()
+                        End Sub,
                         Reply(DialogResult.OK))
                  Using dialog As New Proxy
                      Assert.Equal(DialogResult.Cancel, dialog.ShowDialog())
@@ -128,10 +123,10 @@ Public Class SettingsTests
                  NewStore()
                  Dim form As MainForm = OpenMainForm()
                  Answer(Reply(DialogResult.OK),
-                        Sub(f) Later(f, Sub()
-                                            CType(f, SettingsForm).CheckForUpdatesButton.PerformClick()
-                                            CType(f, SettingsForm).CancelButton.PerformClick()
-                                        End Sub),
+                        Sub(f)
+                            CType(f, SettingsForm).CheckForUpdatesButton.PerformClick()
+                            CType(f, SettingsForm).CancelButton.PerformClick()
+                        End Sub,
                         Reply(DialogResult.OK))
                  form.ExtraMenuItem1.PerformClick()
                  form.SaveMenuItem.PerformClick()
@@ -161,11 +156,11 @@ Public Class SettingsTests
                  Assert.False(unhandled.ExitApplication)
 
                  Answer(Reply(DialogResult.OK), Reply(DialogResult.OK),
-                        Sub(f) Later(f, Sub()
-                                            Dim link As LinkLabel = CType(f, SettingsForm).KindleHelpLinkLabel
-                                            Invoke(link, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(link.Links(0)))
-                                            CType(f, SettingsForm).CancelButton.PerformClick()
-                                        End Sub),
+                        Sub(f)
+                            Dim link As LinkLabel = CType(f, SettingsForm).KindleHelpLinkLabel
+                            Invoke(link, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(link.Links(0)))
+                            CType(f, SettingsForm).CancelButton.PerformClick()
+                        End Sub,
                         Reply(DialogResult.OK))
                  form.MenuItem30.PerformClick()
                  Invoke(form.EmailPictureBox, "OnClick", EventArgs.Empty)
@@ -189,16 +184,16 @@ Public Class SettingsTests
                  File.WriteAllText(plain, "just text, not encrypted")
                  Dim said As New List(Of String)
                  Dim form As MainForm = OpenMainForm()
-                 Answer(Sub(f) Later(f, Sub()
-                                            Dim d As DecryptFile = CType(f, DecryptFile)
-                                            d.BrowseButton.PerformClick()
-                                            d.DecryptButton.PerformClick()
-                                            said.Add(d.ResultLabel.Text)
-                                            d.PathBox.Text = plain
-                                            d.DecryptButton.PerformClick()
-                                            said.Add(d.ResultLabel.Text)
-                                            d.CloseButton.PerformClick()
-                                        End Sub),
+                 Answer(Sub(f)
+                            Dim d As DecryptFile = CType(f, DecryptFile)
+                            d.BrowseButton.PerformClick()
+                            d.DecryptButton.PerformClick()
+                            said.Add(d.ResultLabel.Text)
+                            d.PathBox.Text = plain
+                            d.DecryptButton.PerformClick()
+                            said.Add(d.ResultLabel.Text)
+                            d.CloseButton.PerformClick()
+                        End Sub,
                         ChooseFile(encrypted))
                  form.ExtraMenuItem2.PerformClick()
                  form.Close()

@@ -60,12 +60,11 @@ Public Class SharingTests
                  Dim plan = AddFile(store, "plan.txt", "the plan", team)
                  Dim form = ShowFolder("Team", "plan.txt")
                  Dim stayedOpen As Boolean
-                 ' The refusal is itself modal, so the dialog is worked after the answer returns.
-                 Answer(Sub(f As Form) f.BeginInvoke(Sub()
-                                                         Share("ann@example.com, bob", False)(f)
-                                                         stayedOpen = f.Visible
-                                                         CType(f, ShareDialog).CancelButton.PerformClick()
-                                                     End Sub), Reply(DialogResult.OK))
+                 Answer(Sub(f As Form)
+                            Share("ann@example.com, bob", False)(f)
+                            stayedOpen = f.Visible
+                            CType(f, ShareDialog).CancelButton.PerformClick()
+                        End Sub, Reply(DialogResult.OK))
                  form.MenuItem22.PerformClick()
                  Assert.True(stayedOpen)
                  Assert.Equal({"Share file plan.txt", "Enter one or more valid e-mail addresses, separated by commas."}, Shown)

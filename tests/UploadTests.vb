@@ -11,11 +11,6 @@ Public Class UploadTests
         Return Nothing
     End Function
 
-    ' Runs the steps after the answer returns, so the modal windows they open are answered too.
-    Private Shared Function Steps(ByVal action As Action(Of Form)) As Action(Of Form)
-        Return Sub(f As Form) f.BeginInvoke(New MethodInvoker(Sub() action(f)))
-    End Function
-
     Private Shared Function LocalFolder() As String
         Dim folder As String = Path.Combine(Path.GetTempPath(), "gExplore-tests", Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
@@ -42,12 +37,12 @@ Public Class UploadTests
                  Dim tree As TreeView = TestHost.Tree(form)
                  tree.SelectedNode = FindNode(tree.Nodes, "Work")
 
-                 Answer(Steps(Sub(f)
+                 Answer(Sub(f)
                             Dim upload As DocumentUploadForm = CType(f, DocumentUploadForm)
                             upload.AddButton.PerformClick()
                             upload.ChangeButton.PerformClick()
                             upload.OkButton.PerformClick()
-                        End Sub),
+                        End Sub,
                         ChooseFile("""" & notes & """ """ & report & """"),
                         Sub(f)
                             Dim picker As FolderPicker = CType(f, FolderPicker)
@@ -76,11 +71,11 @@ Public Class UploadTests
                  Dim store As DocumentsRequest = NewStore()
                  Dim form As MainForm = OpenMainForm()
 
-                 Answer(Steps(Sub(f)
+                 Answer(Sub(f)
                             Dim upload As DocumentUploadForm = CType(f, DocumentUploadForm)
                             upload.OkButton.PerformClick()
                             upload.CancelButton.PerformClick()
-                        End Sub),
+                        End Sub,
                         Reply(DialogResult.OK))
                  form.ExitMenuItem.PerformClick()
 
