@@ -18,8 +18,7 @@ Friend NotInheritable Class CryptoHelper
         Dim AES As New AesManaged
         Dim result As String
 
-        strEncrypt = StripMarkers(strEncrypt)
-        plainBytes = System.Text.Encoding.ASCII.GetBytes(strEncrypt.ToCharArray())
+        plainBytes = System.Text.Encoding.UTF8.GetBytes(strEncrypt.ToCharArray())
 
         'lets make sure that password is 32 characters long to satisfy AES algorithm
         intLen = password.Length
@@ -85,21 +84,22 @@ Friend NotInheritable Class CryptoHelper
         End If
 
         keyBytes = System.Text.Encoding.ASCII.GetBytes(password.ToCharArray())
-        ReDim BM2(bytearray.Length)
         memStream = New MemoryStream(bytearray)
+        ' A wrong key or corrupt data throws here, for the caller to report.
         Try
             cryptStream = New CryptoStream(memStream,
                                         AES.CreateDecryptor(keyBytes, passByte),
                                         CryptoStreamMode.Read)
-            cryptStream.Read(BM2, 0, BM2.Length)
-            cryptStream.FlushFinalBlock()
-            memStream.Close()
+            Dim plainStream As New MemoryStream
+            cryptStream.CopyTo(plainStream)
+            BM2 = plainStream.ToArray()
             cryptStream.Close()
-        Catch
+        Finally
+            memStream.Close()
         End Try
 
-        Dim ut = System.Text.Encoding.ASCII.GetString(BM2).TrimEnd(ChrW(0))
-        Return StripMarkers(ut)
+        Dim ut = System.Text.Encoding.UTF8.GetString(BM2)
+        Return ut
 
     End Function
 

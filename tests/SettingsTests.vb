@@ -180,8 +180,10 @@ Public Class SettingsTests
                  Directory.CreateDirectory(folder)
                  Dim encrypted As String = Path.Combine(folder, "notes.txt.encrypted")
                  Dim plain As String = Path.Combine(folder, "plain.txt")
-                 File.WriteAllText(encrypted, CryptoHelper.Encrypt("Meeting at noon"))
+                 Dim broken As String = Path.Combine(folder, "broken.txt.encrypted")
+                 File.WriteAllText(encrypted, CryptoHelper.Encrypt("Meeting #2 at the café"))
                  File.WriteAllText(plain, "just text, not encrypted")
+                 File.WriteAllText(broken, "bm90IGEgY2lwaGVy")
                  Dim said As New List(Of String)
                  Dim form As MainForm = OpenMainForm()
                  Answer(Sub(f)
@@ -192,6 +194,9 @@ Public Class SettingsTests
                             d.PathBox.Text = plain
                             d.DecryptButton.PerformClick()
                             said.Add(d.ResultLabel.Text)
+                            d.PathBox.Text = broken
+                            d.DecryptButton.PerformClick()
+                            said.Add(d.ResultLabel.Text)
                             d.CloseButton.PerformClick()
                         End Sub,
                         ChooseFile(encrypted))
@@ -199,10 +204,11 @@ Public Class SettingsTests
                  form.Close()
 
                  Dim target As String = Path.Combine(folder, "notes-decrypted.txt")
-                 Assert.Equal({"The decrypted file was saved to " & target, "The file is not encrypted; it was left as it is."}, said)
-                 Assert.Equal("Meeting at noon", File.ReadAllText(target))
+                 Assert.Equal({"The decrypted file was saved to " & target, "The file is not encrypted; it was left as it is."}, said.Take(2))
+                 Assert.StartsWith("Could not decrypt the file: ", said(2))
+                 Assert.Equal("Meeting #2 at the café", File.ReadAllText(target))
                  Assert.Equal("just text, not encrypted", File.ReadAllText(plain))
-                 Assert.Equal(3, Directory.GetFiles(folder).Length)
+                 Assert.Equal(4, Directory.GetFiles(folder).Length)
              End Sub)
     End Sub
 
