@@ -230,7 +230,7 @@ Partial Public NotInheritable Class MainForm
         ' document.
         For Each node In treenode
             Dim docn As Document = TryCast(node.Tag, Document)
-            If docn.Id = doc.Id Then
+            If Not IsNothing(docn) AndAlso docn.Id = doc.Id Then
                 Return node
             Else
                 Dim nn = FindTreeNode(node.Nodes, doc)
@@ -662,50 +662,55 @@ Partial Public NotInheritable Class MainForm
 
         StatusLabel10.Text = My.Resources.Form1_WriteStream_1 & doc.Title & My.Resources.Form1_WriteStream_3
 
-        ' FileMode.Create truncates an existing file. The save dialog has already asked before
-        ' overwriting.
-        Dim fs As FileStream = New FileStream(fileoutput, FileMode.Create)
+        Dim fs As FileStream = Nothing
         Dim bufferSize As Integer = 2048
         Dim bytesread As Integer = 0
         Dim buffer As Byte() = New Byte(bufferSize - 1) {}
         Dim bytesWritten As Long = 0
 
-        ' write the file to disk
-        Do
-            ' Read can return fewer than bufferSize bytes, so only bytesread bytes are written. A
-            ' return of 0 marks the end of the stream; that pass writes nothing and the loop ends.
-            bytesread = sr.Read(buffer, 0, bufferSize)
-            fs.Write(buffer, 0, bytesread)
-            ' allow the UI to update itself so that is doesn't look hung to the user
-            Application.DoEvents()
+        ' A failed read or write still closes the streams and the progress window.
+        Try
+            ' FileMode.Create truncates an existing file. The save dialog has already asked before
+            ' overwriting.
+            fs = New FileStream(fileoutput, FileMode.Create)
 
-            ' DoEvents lets other event handlers of this form run while the download loop is still
-            ' going.
+            ' write the file to disk
+            Do
+                ' Read can return fewer than bufferSize bytes, so only bytesread bytes are written. A
+                ' return of 0 marks the end of the stream; that pass writes nothing and the loop ends.
+                bytesread = sr.Read(buffer, 0, bufferSize)
+                fs.Write(buffer, 0, bytesread)
+                ' allow the UI to update itself so that is doesn't look hung to the user
+                Application.DoEvents()
+
+                ' DoEvents lets other event handlers of this form run while the download loop is still
+                ' going.
+                If IsNothing(progress) = False Then
+                    progress.AdvanceProgress(bytesread)
+                    progress.Refresh()
+                End If
+
+                bytesWritten += bytesread
+                If doc.QuotaBytesUsed > 0 Then
+                    ' Example: 3,072 of 4,096 bytes gives 75. Math.Round with 0 digits rounds halves
+                    ' to even, so 2.5 shows as 2. The value is not capped, so a stream longer than
+                    ' QuotaBytesUsed shows more than 100.
+                    Dim percent As Integer = Convert.ToInt32(Math.Round(CType(bytesWritten, Double) / CType(doc.QuotaBytesUsed, Double) * 100, 0))
+                    StatusLabel10.Text = My.Resources.Form1_WriteStream_1 & doc.Title & My.Resources.Form1_WriteStream_6 & percent.ToString() & My.Resources.Form1_WriteStream_7
+                End If
+
+            Loop While bytesread > 0
+            fs.Flush()
+        Finally
+            If Not IsNothing(fs) Then fs.Close()
+            Cursor = Cursors.Default
+            sr.Close()
+
             If IsNothing(progress) = False Then
-                progress.AdvanceProgress(bytesread)
-                progress.Refresh()
+                progress.Close()
+                progress.Dispose()
             End If
-
-            bytesWritten += bytesread
-            If doc.QuotaBytesUsed > 0 Then
-                ' Example: 3,072 of 4,096 bytes gives 75. Math.Round with 0 digits rounds halves
-                ' to even, so 2.5 shows as 2. The value is not capped, so a stream longer than
-                ' QuotaBytesUsed shows more than 100.
-                Dim percent As Integer = Convert.ToInt32(Math.Round(CType(bytesWritten, Double) / CType(doc.QuotaBytesUsed, Double) * 100, 0))
-                StatusLabel10.Text = My.Resources.Form1_WriteStream_1 & doc.Title & My.Resources.Form1_WriteStream_6 & percent.ToString() & My.Resources.Form1_WriteStream_7
-            End If
-
-        Loop While bytesread > 0
-
-        fs.Flush()
-        fs.Close()
-        Cursor = Cursors.Default
-        sr.Close()
-
-        If IsNothing(progress) = False Then
-            progress.Close()
-            progress.Dispose()
-        End If
+        End Try
 
         ' Resets the status text that the percent updates kept rewriting.
         StatusLabel10.Text = Application.ProductName

@@ -40,11 +40,9 @@ Public NotInheritable Class SendDocumentForm
             Dim FullPathsOfExportedDocuments As New List(Of String)
             For Each GoogleDocument As Document In DocumentsToEmail
 
-                ' An empty path means the export failed.
+                ' An empty path means the export failed; Yes tries it again.
                 Dim newFilePath As String = Exporter.DownloadDocument(GoogleDocument, String.Empty)
-                If newFilePath <> String.Empty Then
-                    FullPathsOfExportedDocuments.Add(newFilePath)
-                Else
+                Do While newFilePath = String.Empty
                     Dim ExportResult As MsgBoxResult = MsgBox("Failed to export Document (" & GoogleDocument.Title & ")" & vbNewLine & vbNewLine & "Try again?", MsgBoxStyle.YesNo)
 
                     ' No abandons the whole send before any mail goes out, so the wait cursor is
@@ -53,7 +51,9 @@ Public NotInheritable Class SendDocumentForm
                         Cursor = Cursors.Default
                         Exit Sub
                     End If
-                End If
+                    newFilePath = Exporter.DownloadDocument(GoogleDocument, String.Empty)
+                Loop
+                FullPathsOfExportedDocuments.Add(newFilePath)
             Next
 
             Try

@@ -105,11 +105,11 @@ Public Class MailTests
         OnUi(Sub()
                  Dim store = NewStore()
                  Dim folder = AddFolder(store, "Work")
-                 AddFile(store, "mail-notes.txt", "notes", folder)
+                 AddFile(store, "mail/notes.txt", "notes", folder)
                  AddFile(store, "mail-plan.pdf", "plan", folder)
                  AddFile(store, "mail-other.txt", "other", folder)
                  Using smtp As New Receiver()
-                     Dim form = ShowFolder("mail-notes.txt", "mail-plan.pdf")
+                     Dim form = ShowFolder("mail/notes.txt", "mail-plan.pdf")
                      Dim listed As New List(Of String)
                      Answer(Sub(f)
                                 listed.AddRange(CType(f, SendDocumentForm).AttachmentsListBox.Items.Cast(Of String)())
@@ -117,7 +117,7 @@ Public Class MailTests
                             End Sub, Reply(DialogResult.OK))
                      Assert.True(MenuEnabled(form, form.EmailFileMenuItem))
                      form.EmailFileMenuItem.PerformClick()
-                     Assert.Equal({"mail-notes.txt", "mail-plan.pdf"}, listed.OrderBy(Function(x) x).ToArray())
+                     Assert.Equal({"mail/notes.txt", "mail-plan.pdf"}, listed.OrderBy(Function(x) x).ToArray())
                      Assert.Equal({"Email Files", "Email Sent"}, Shown)
                      Dim mail As String = smtp.Messages(1).Single()
                      Assert.Contains("From: " & UserName, mail)
@@ -125,7 +125,7 @@ Public Class MailTests
                      Assert.Contains("bob@example.org", mail)
                      Assert.Contains("Subject: Reports", mail)
                      Assert.Contains("Both files.", mail)
-                     Assert.Contains("name=mail-notes.txt", mail)
+                     Assert.Contains("name=mailnotes.txt", mail)
                      Assert.Contains("name=mail-plan.pdf", mail)
                      Assert.DoesNotContain("mail-other.txt", mail)
                      form.Close()
@@ -155,21 +155,38 @@ Public Class MailTests
     End Sub
 
     <Fact>
-    Public Sub EmailStopsWhenAFailedExportIsNotTriedAgain()
+    Public Sub EmailStopsWhenAFailedExportIsNotTriedAgainAndTriesItAgainOnYes()
         OnUi(Sub()
                  Dim store = NewStore()
                  Dim title As String = "retry-" & Guid.NewGuid().ToString("N") & ".txt"
                  AddFile(store, title, "text", AddFolder(store, "Work"))
                  Dim blocker As String = Path.Combine(Path.GetTempPath(), title)
                  Directory.CreateDirectory(blocker)
-                 Dim form = ShowFolder(title)
-                 Answer(Sub(f) Compose(f, "ann@example.com", Sub() CType(f, SendDocumentForm).CancelButton.PerformClick()),
-                        Reply(DialogResult.OK),
-                        Reply(DialogResult.No))
-                 form.EmailFileMenuItem.PerformClick()
-                 Directory.Delete(blocker)
-                 Assert.Equal({"Email Files", "Error while downloading document.", "Failed to export Document (" & title & ")" & vbNewLine & vbNewLine & "Try again?"}, Shown)
-                 form.Close()
+                 Dim failed As String() = {"Email Files", "Error while downloading document.", "Failed to export Document (" & title & ")" & vbNewLine & vbNewLine & "Try again?"}
+                 Using smtp As New Receiver()
+                     Dim form = ShowFolder(title)
+                     Answer(Sub(f) Compose(f, "ann@example.com", Sub() CType(f, SendDocumentForm).CancelButton.PerformClick()),
+                            Reply(DialogResult.OK),
+                            Reply(DialogResult.No))
+                     form.EmailFileMenuItem.PerformClick()
+                     Assert.Equal(failed, Shown)
+                     ' The failed download leaves no progress window open and no wait cursor.
+                     Assert.Empty(Application.OpenForms.OfType(Of ProgressForm)())
+                     Assert.Equal(Cursors.Default, form.Cursor)
+
+                     Shown.Clear()
+                     Answer(Sub(f) Compose(f, "ann@example.com"),
+                            Reply(DialogResult.OK),
+                            Sub(f)
+                                Directory.Delete(blocker)
+                                f.DialogResult = DialogResult.Yes
+                            End Sub,
+                            Reply(DialogResult.OK))
+                     form.EmailFileMenuItem.PerformClick()
+                     Assert.Equal(failed.Concat({"Email Sent"}), Shown)
+                     Assert.Contains("name=" & title, smtp.Messages(1).Single())
+                     form.Close()
+                 End Using
              End Sub)
     End Sub
 

@@ -81,6 +81,7 @@ Public Module TestHost
                     f.DialogResult = DialogResult.Cancel
                 Else
                     answered.Add(f)
+                    AddHandler f.VisibleChanged, Sub() If Not f.Visible Then answered.Remove(f)
                     Shown.Add(TextOf(f))
                     ' Run after this tick, so that a window the answer opens is answered too.
                     Dim handler As Action(Of Form) = answers.Dequeue()
@@ -158,7 +159,7 @@ Public Module TestHost
 
     ''' <summary>A new file in the store with the given text, inside folder when given.</summary>
     Public Function AddFile(ByVal store As DocumentsRequest, ByVal title As String, ByVal text As String, Optional ByVal folder As Document = Nothing) As Document
-        Dim local As String = Path.Combine(Path.GetTempPath(), "gExplore-tests", Guid.NewGuid().ToString("N") & "-" & title)
+        Dim local As String = Path.Combine(Path.GetTempPath(), "gExplore-tests", Guid.NewGuid().ToString("N") & "-" & title.Replace("/"c, "-"c))
         File.WriteAllText(local, text)
         Dim entry As Google.GData.Documents.DocumentEntry = store.Service.UploadDocument(local, title)
         Dim doc As Document = store.Retrieve(entry.ResourceId)
