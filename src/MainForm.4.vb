@@ -781,6 +781,7 @@ Partial Public NotInheritable Class MainForm
             ' With no node selected, the dialog runs with no parent and the tree is not updated.
             Dim rootDialog As New CollectionNameDialog(_documentService, Nothing)
             rootDialog.ShowDialog()
+            rootDialog.Dispose()
 
         End If
 

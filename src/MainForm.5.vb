@@ -44,9 +44,8 @@ Partial Public Class MainForm
             list.Add(link.AbsoluteUri)
         Next
 
-        ' A node must be selected in the tree, because the dialog needs the currently shown
-        ' folder.
-        Dim selectedFolder As Google.Documents.Document = FileTree.SelectedNode.Tag
+        ' The currently shown folder, Nothing when no node is selected in the tree.
+        Dim selectedFolder As Google.Documents.Document = FileTree.SelectedNode?.Tag
         Dim dialog As New DocumentPropertiesDialog(Me._documentService, list, document, selectedFolder)
         If dialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
             If dialog.FoldersChanged Then
@@ -114,7 +113,7 @@ Partial Public Class MainForm
             ' Return the node at the tree view's client location.
             Dim targetNode As TreeNode = FileTree.GetNodeAt(FileTree.PointToClient(New Point(e.X, e.Y)))
 
-            StatusLabel10.Text = "Moving " + items.Count.ToString + " file(s) to " + targetNode.Text + "..."
+            If Not IsNothing(targetNode) Then StatusLabel10.Text = "Moving " + items.Count.ToString + " file(s) to " + targetNode.Text + "..."
 
         End If
 
@@ -541,7 +540,7 @@ Partial Public Class MainForm
             ' A new request is built from the current settings and proxy before every delete.
             Me._documentService.SetRequest(New DocumentsRequest(Me._documentService.GetRequestSettings()))
             Me._documentService.GetRequest().Proxy = Me._documentService.GetProxy()
-            Me._documentService.GetRequest().Service.Delete(New Uri(String.Format("https://docs.google.com/feeds/default/private/full/document%3A{0}", document.ResourceId)), document.ETag)
+            Me._documentService.GetRequest().Service.Delete(New Uri(String.Format("https://docs.google.com/feeds/default/private/full/{0}", Uri.EscapeDataString(document.ResourceId))), document.ETag)
 
             Return True
 
@@ -692,8 +691,8 @@ Partial Public Class MainForm
 
         Try
             ' The extension is upper-cased and its dot is dropped, so "report.pdf" gives "PDF". A
-            ' file name with no extension has an empty Extension, and Substring(1) then throws.
-            Dim extension As String = fileInfo.Extension.ToUpper.Substring(1)
+            ' file name with no extension gives "", which the table below lacks.
+            Dim extension As String = fileInfo.Extension.ToUpper.TrimStart("."c)
 
             ' The content type comes from the library's DocumentTypes table. An extension missing
             ' from the table is rejected before anything is sent.
@@ -704,8 +703,8 @@ Partial Public Class MainForm
 
             Dim factory As Google.GData.Client.GDataRequestFactory = Me._documentService.GetService().RequestFactory
             ' The request factory belongs to the service and is shared by later requests. Headers
-            ' are cleared before this upload and again afterwards so that the If-Match and
-            ' Content-Length values apply to this upload only.
+            ' are cleared before this upload and again afterwards, even when it fails, so that the
+            ' If-Match and Content-Length values apply to this upload only.
             factory.CustomHeaders.Clear()
             ' If-Match carries the entry's ETag, which ties the upload to the version of the
             ' document held in the entry.
@@ -714,9 +713,9 @@ Partial Public Class MainForm
             ' TryCast returns Nothing when the response is not a DocumentEntry, so callers may
             ' receive Nothing.
             updatedEntry = TryCast(Me._documentService.GetService().Update(New Uri(entry.MediaUri.ToString), stream, contentType, entry.Title.Text), Google.GData.Documents.DocumentEntry)
-            factory.CustomHeaders.Clear()
 
         Finally
+            Me._documentService.GetService().RequestFactory.CustomHeaders.Clear()
             stream.Close()
         End Try
 

@@ -50,15 +50,20 @@ Partial Public NotInheritable Class MainForm
 
          proc.Start()
          proc.WaitForExit()
+         proc.Dispose()
 
          eventualHash = CryptoHelper.Md5FileHash(fileName)
 
          If initialHash = eventualHash Then Return
 
          If MsgBox("Do you want to upload this file?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "gExplorer") = MsgBoxResult.Yes Then
-            Dim folder As Document = TryCast(Me.FileTree().SelectedNode.Tag, Document)
-            Me._documentService.UploadFile(fileName, folder, fileName, AddressOf OnUploadCompleted, AddressOf OnUploadProgress, True)
-            Me.TryDeleteRemoteEntry(doc.DocumentEntry)
+            Dim folder As Document = TryCast(Me.FileTree().SelectedNode?.Tag, Document)
+            ' The old entry is deleted only once the upload has completed without an error.
+            Dim completed As GData.AsyncOperationCompletedEventHandler = Sub(s, args)
+                                                                            OnUploadCompleted(s, args)
+                                                                            If args.Error Is Nothing Then Me.TryDeleteRemoteEntry(doc.DocumentEntry)
+                                                                         End Sub
+            Me._documentService.UploadFile(fileName, folder, fileName, completed, AddressOf OnUploadProgress, True)
             Me.LoadFolderContents(folder)
          End If
       End If

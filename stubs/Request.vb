@@ -119,6 +119,8 @@ Namespace Google.Documents
         ' Adds the folder to the document's parents, or with no folder moves it to the top level.
         Public Function MoveDocumentTo(folder As Document, doc As Document) As Document
             Dim st As Store = Service.OpenStore()
+            ' A collection that is gone takes no document.
+            If folder IsNot Nothing Then st.Find(folder.ResourceId)
             Dim e As StoredEntry = st.Change(doc.ResourceId, Sub(x)
                 If folder Is Nothing Then
                     x.Parents.Clear()

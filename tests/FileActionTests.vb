@@ -338,6 +338,8 @@ Public Class FileActionTests
                  Assert.Empty(store.Retrieve(doc.ResourceId).ParentFolders)
                  Assert.Empty(Listed(form))
                  Assert.Equal(2, Shown.Count)
+                 Dim below = fileTree.PointToScreen(New Point(3, fileTree.ClientSize.Height - 3))
+                 Invoke(fileTree, "OnDragOver", New DragEventArgs(New DataObject(List(form).SelectedItems), 0, below.X, below.Y, DragDropEffects.Move, DragDropEffects.None))
                  form.Close()
              End Sub)
     End Sub
@@ -363,7 +365,7 @@ Public Class FileActionTests
     End Sub
 
     <Fact>
-    Public Sub UploadNewVersionRefusesAnUnknownExtension()
+    Public Sub UploadNewVersionRefusesAnUnknownExtensionAndClearsItsHeadersAfterAFailure()
         OnUi(Sub()
                  Dim store = NewStore()
                  Dim folder = AddFolder(store, "Work")
@@ -371,18 +373,28 @@ Public Class FileActionTests
                  Dim form = OpenMainForm()
                  ShowFolder(form, folder)
                  SelectFiles(form, "report.txt")
-                 Dim local = LocalPath("report.xyz")
-                 File.WriteAllText(local, "version 2")
-                 Answer(ChooseFile(local))
-                 Dim refusal = Assert.Throws(Of ArgumentException)(Sub() form.MenuItem55.PerformClick())
-                 Assert.Equal("Unhandled document extension 'XYZ'", refusal.Message)
+                 For Each nameAndExtension As String() In {New String() {"report.xyz", "XYZ"}, New String() {"report", ""}}
+                     Dim local = LocalPath(nameAndExtension(0))
+                     File.WriteAllText(local, "version 2")
+                     Answer(ChooseFile(local))
+                     Dim refusal = Assert.Throws(Of ArgumentException)(Sub() form.MenuItem55.PerformClick())
+                     Assert.Equal("Unhandled document extension '" & nameAndExtension(1) & "'", refusal.Message)
+                 Next
                  Assert.Equal("version 1", Content(store, store.Retrieve(doc.ResourceId)))
+
+                 ' The file is deleted elsewhere, so the upload itself fails.
+                 store.Service.Delete(New Uri("store:" & doc.ResourceId), doc.ETag)
+                 Dim again = LocalPath("report.txt")
+                 File.WriteAllText(again, "version 2")
+                 Answer(ChooseFile(again))
+                 Assert.Throws(Of InvalidOperationException)(Sub() form.MenuItem55.PerformClick())
+                 Assert.Empty(Field(Of DocumentsClient)(form, "_documentService").GetService().RequestFactory.CustomHeaders)
                  form.Close()
              End Sub)
     End Sub
 
     <Fact>
-    Public Sub EditLocallyUploadsTheChangedFileAndDeletesTheOldEntry()
+    Public Sub EditLocallyUploadsTheChangedFileAndDeletesTheOldEntryOnlyAfterASuccess()
         OnUi(Sub()
                  Dim store = NewStore()
                  Dim folder = AddFolder(store, "Work")
@@ -390,24 +402,33 @@ Public Class FileActionTests
                  Dim title = "edit-" & Guid.NewGuid().ToString("N") & ".sh"
                  Dim old = AddFile(store, title, "#!/bin/sh" & vbLf & "echo edited >> ""$1""" & vbLf & "exit 0" & vbLf, folder)
                  Dim local = Path.Combine(Path.GetTempPath(), title)
-                 File.WriteAllText(local, "")
-                 MakeExecutable(local)
                  Dim form = OpenMainForm()
                  ShowFolder(form, folder)
-                 SelectFiles(form, title)
-                 Assert.True(form.EditLocallyMenuItem.Enabled)
-                 Answer(Reply(DialogResult.Yes))
-                 Try
-                     form.EditLocallyMenuItem.PerformClick()
-                 Finally
-                     File.Delete(local)
-                 End Try
+                 Dim edit = Sub(replies As Action(Of Form)())
+                                File.WriteAllText(local, "")
+                                MakeExecutable(local)
+                                SelectFiles(form, title)
+                                Assert.True(form.EditLocallyMenuItem.Enabled)
+                                Answer(replies)
+                                Try
+                                    form.EditLocallyMenuItem.PerformClick()
+                                Finally
+                                    File.Delete(local)
+                                End Try
+                            End Sub
+                 edit({Reply(DialogResult.Yes)})
                  Assert.Equal("Do you want to upload this file?", Shown.Single())
                  Assert.Null(store.Retrieve(old.ResourceId))
                  Dim uploaded = store.GetFolderContent(folder).Entries.Single()
                  Assert.Equal(title, uploaded.Title)
                  Assert.EndsWith("edited" & vbLf, Content(store, uploaded))
                  Assert.Equal(New String() {title}, Listed(form))
+
+                 ' The collection is deleted elsewhere, so the next upload into it fails.
+                 store.Service.Delete(New Uri("store:" & folder.ResourceId), folder.ETag)
+                 edit({Reply(DialogResult.Yes), Reply(DialogResult.OK)})
+                 Assert.NotNull(store.Retrieve(uploaded.ResourceId))
+                 Assert.Equal(3, Shown.Count)
                  form.Close()
              End Sub)
     End Sub

@@ -149,11 +149,17 @@ Public Class SearchTests
     End Sub
 
     <Fact>
-    Public Sub CollectionsFromResultsOpensTheDialog()
+    Public Sub CollectionsFromResultsOpensTheDialogEvenWithNoCollectionSelected()
         OnUi(Sub()
                  Dim store = NewStore()
                  AddFile(store, "plan.txt", "the plan")
+                 AddFolder(store, "Old")
                  Dim form = OpenMainForm()
+                 ' Deleting the selected collection leaves no node selected.
+                 Tree(form).SelectedNode = Tree(form).Nodes(0).Nodes(0)
+                 Answer(Reply(DialogResult.Yes))
+                 form.FolderMenuItem3.PerformClick()
+                 Assert.Null(Tree(form).SelectedNode)
                  Dim list = Search(form, "plan")
                  SelectResult(list, "plan.txt")
                  Dim opened As Form = Nothing
