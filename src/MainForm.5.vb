@@ -688,6 +688,7 @@ Partial Public Class MainForm
 
         Dim updatedEntry As Google.GData.Documents.DocumentEntry
         updatedEntry = Nothing
+        Dim factory As Google.GData.Client.GDataRequestFactory = Me._documentService.GetService().RequestFactory
 
         Try
             ' The extension is upper-cased and its dot is dropped, so "report.pdf" gives "PDF". A
@@ -701,7 +702,6 @@ Partial Public Class MainForm
                 Throw New ArgumentException((("Unhandled document extension '" + extension) & "'"))
             End If
 
-            Dim factory As Google.GData.Client.GDataRequestFactory = Me._documentService.GetService().RequestFactory
             ' The request factory belongs to the service and is shared by later requests. Headers
             ' are cleared before this upload and again afterwards, even when it fails, so that the
             ' If-Match and Content-Length values apply to this upload only.
@@ -715,7 +715,7 @@ Partial Public Class MainForm
             updatedEntry = TryCast(Me._documentService.GetService().Update(New Uri(entry.MediaUri.ToString), stream, contentType, entry.Title.Text), Google.GData.Documents.DocumentEntry)
 
         Finally
-            Me._documentService.GetService().RequestFactory.CustomHeaders.Clear()
+            factory.CustomHeaders.Clear()
             stream.Close()
         End Try
 

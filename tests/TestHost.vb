@@ -69,8 +69,6 @@ Public Module TestHost
     End Sub
 
     Private Sub AnswerModalWindow(ByVal sender As Object, ByVal e As EventArgs)
-        ' Mono shows a reused window (a file dialog) again: it is answered anew once it is shown again.
-        answered.RemoveWhere(Function(f) Not f.Visible)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If f.Modal AndAlso f.Visible AndAlso Not answered.Contains(f) Then
                 If answers.Count = 0 Then
@@ -81,12 +79,13 @@ Public Module TestHost
                     f.DialogResult = DialogResult.Cancel
                 Else
                     answered.Add(f)
-                    AddHandler f.VisibleChanged, Sub() If Not f.Visible Then answered.Remove(f)
                     Shown.Add(TextOf(f))
                     ' Run after this tick, so that a window the answer opens is answered too.
                     Dim handler As Action(Of Form) = answers.Dequeue()
                     marshal.BeginInvoke(New MethodInvoker(Sub() handler(f)))
                 End If
+                ' Mono shows a reused window (a file dialog) again: it is answered anew once it is shown again.
+                AddHandler f.VisibleChanged, Sub() If Not f.Visible Then answered.Remove(f)
                 waitingSince = Date.MaxValue
                 Return
             End If
