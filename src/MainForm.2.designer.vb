@@ -6,8 +6,6 @@ Partial Public NotInheritable Class MainForm
     Private WithEvents FileTree As System.Windows.Forms.TreeView
     Private WithEvents ItemList As System.Windows.Forms.ListView
     Private WithEvents NameColumn As System.Windows.Forms.ColumnHeader
-    Private WithEvents LastModifiedColumnHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents DocumentListContextMenu As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents OpenInBrowserMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuSeparator9 As System.Windows.Forms.ToolStripSeparator
 End Class

@@ -9,7 +9,6 @@ Imports Google.GData.Extensions
 Partial Public NotInheritable Class MainForm
         Inherits Form
 
-        Friend WithEvents statusStripLabel As ToolStripStatusLabel
         Friend WithEvents copyDropDownMenuItem As ToolStripMenuItem
         Friend WithEvents mainViewMenuItem As ToolStripMenuItem
 End Class

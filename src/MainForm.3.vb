@@ -121,7 +121,7 @@ Partial Public NotInheritable Class MainForm
                 Next
             End If
 
-            StatusLabel10.Text = Me.ItemList.Items.Count.ToString() & My.Resources.Form1_UpdateFileListing_14
+            StatusStripLabel.Text = Me.ItemList.Items.Count.ToString() & My.Resources.Form1_UpdateFileListing_14
 
         Catch ex As Exception
             ' The cursor is reset before the message box so the dialog does not appear under a
@@ -384,7 +384,7 @@ Partial Public NotInheritable Class MainForm
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub OnExitClicked(ByVal sender As Object, ByVal e As EventArgs) Handles NewFolderItem.Click
+    Private Sub OnExitClicked(ByVal sender As Object, ByVal e As EventArgs) Handles ExitMenuItemAlt.Click
         Application.Exit()
     End Sub
 
@@ -430,7 +430,7 @@ Partial Public NotInheritable Class MainForm
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub OnPropertiesClicked(ByVal sender As Object, ByVal e As EventArgs) Handles ViewMenuItem.Click
+    Private Sub OnPropertiesClicked(ByVal sender As Object, ByVal e As EventArgs) Handles UploadFileMenuItem.Click
         EditDocumentProperties()
     End Sub
 
@@ -450,7 +450,7 @@ Partial Public NotInheritable Class MainForm
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub OnOpenDocumentClicked(ByVal sender As Object, ByVal e As EventArgs) Handles ListMenuItem2.Click
+    Private Sub OnOpenDocumentClicked(ByVal sender As Object, ByVal e As EventArgs) Handles OpenInBrowserMenuItem.Click
 
 
         If ItemList.SelectedItems.Count > 0 Then
@@ -480,36 +480,36 @@ Partial Public NotInheritable Class MainForm
         ' entries.
         If Me.ItemList.SelectedItems.Count = 0 Then
 
-            DeleteMenuItem.Enabled = False
-            SettingsItem.Enabled = False
-            HelpMenuItem.Enabled = False
-            ReloadMenuItem.Enabled = False
-            MenuItem07.Enabled = False
-            MenuItem12.Enabled = False
-            DetailsMenuItem.Enabled = False
-            AboutMenuItem.Enabled = False
-            MenuItem14.Enabled = False
-            MenuItem22.Enabled = False
-            MenuItem24.Enabled = False
-            MenuItem39.Enabled = False
-            MenuItem54.Enabled = False
-            MenuItem55.Enabled = False
+            FindMenuItem.Enabled = False
+            RemoveFromCollectionMenuItem.Enabled = False
+            DownloadFileMenuItem.Enabled = False
+            RenameFileMenuItem.Enabled = False
+            StarredMenuItem.Enabled = False
+            CopyNamesMenuItem.Enabled = False
+            ViewFileCollectionsMenuItem.Enabled = False
+            AdvancedPropertiesMenuItem.Enabled = False
+            DeleteFileMenuItem.Enabled = False
+            ShareMenuItem.Enabled = False
+            ViewSharingMenuItem.Enabled = False
+            SelectMenuItem.Enabled = False
+            SendToKindleMenuItem.Enabled = False
+            UploadNewVersionMenuItem.Enabled = False
             EmailFileMenuItem.Enabled = False
             EditLocallyMenuItem.Enabled = False
 
         Else
 
-            DeleteMenuItem.Enabled = True
-            HelpMenuItem.Enabled = True
-            ReloadMenuItem.Enabled = True
-            MenuItem07.Enabled = True
-            MenuItem12.Enabled = True
-            DetailsMenuItem.Enabled = True
-            AboutMenuItem.Enabled = True
-            MenuItem22.Enabled = True
-            MenuItem24.Enabled = True
-            MenuItem14.Enabled = True
-            MenuItem39.Enabled = True
+            FindMenuItem.Enabled = True
+            DownloadFileMenuItem.Enabled = True
+            RenameFileMenuItem.Enabled = True
+            StarredMenuItem.Enabled = True
+            CopyNamesMenuItem.Enabled = True
+            ViewFileCollectionsMenuItem.Enabled = True
+            AdvancedPropertiesMenuItem.Enabled = True
+            ShareMenuItem.Enabled = True
+            ViewSharingMenuItem.Enabled = True
+            DeleteFileMenuItem.Enabled = True
+            SelectMenuItem.Enabled = True
             EmailFileMenuItem.Enabled = True
 
             Dim doc As Google.Documents.Document
@@ -517,26 +517,26 @@ Partial Public NotInheritable Class MainForm
 
             'disabled remove from folder on the root folder
             If doc.DocumentEntry.ParentFolders.Count > 0 Then
-                SettingsItem.Enabled = True
+                RemoveFromCollectionMenuItem.Enabled = True
             Else
-                SettingsItem.Enabled = False
+                RemoveFromCollectionMenuItem.Enabled = False
             End If
 
 
             If doc.DocumentEntry.IsStarred Then
-                MenuItem07.Text = My.Resources.Form1_MenuToolStrip_Opening_1
+                StarredMenuItem.Text = My.Resources.Form1_MenuToolStrip_Opening_1
             Else
-                MenuItem07.Text = My.Resources.Form1_MenuToolStrip_Opening_14
+                StarredMenuItem.Text = My.Resources.Form1_MenuToolStrip_Opening_14
 
             End If
 
             ' The star text and the document and local-edit states follow the first selected item
             ' only.
             If doc.DocumentEntry.IsDocument Then
-                MenuItem55.Enabled = True
+                UploadNewVersionMenuItem.Enabled = True
                 EditLocallyMenuItem.Enabled = False
             Else
-                MenuItem55.Enabled = False
+                UploadNewVersionMenuItem.Enabled = False
                 EditLocallyMenuItem.Enabled = True
             End If
 
@@ -556,7 +556,7 @@ Partial Public NotInheritable Class MainForm
                 End If
             Next
 
-            MenuItem54.Enabled = (MustContinue)
+            SendToKindleMenuItem.Enabled = (MustContinue)
 
         End If
 
@@ -564,10 +564,10 @@ Partial Public NotInheritable Class MainForm
         ' untagged root.
         Dim nodeTag As Google.Documents.Document = TryCast(FileTree.SelectedNode.Tag, Google.Documents.Document)
         If IsNothing(nodeTag) Then
-            ListMenuItem19.Enabled = False
+            DownloadDirectoryListingMenuItem.Enabled = False
 
         Else
-            ListMenuItem19.Enabled = True
+            DownloadDirectoryListingMenuItem.Enabled = True
 
         End If
 
@@ -579,7 +579,7 @@ Partial Public NotInheritable Class MainForm
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub OnSaveFileClicked(ByVal sender As Object, ByVal e As EventArgs) Handles HelpMenuItem.Click
+    Private Sub OnSaveFileClicked(ByVal sender As Object, ByVal e As EventArgs) Handles DownloadFileMenuItem.Click
 
 
         If ItemList.SelectedItems.Count > 0 Then
@@ -660,7 +660,7 @@ Partial Public NotInheritable Class MainForm
         End If
 
 
-        StatusLabel10.Text = My.Resources.Form1_WriteStream_1 & doc.Title & My.Resources.Form1_WriteStream_3
+        StatusStripLabel.Text = My.Resources.Form1_WriteStream_1 & doc.Title & My.Resources.Form1_WriteStream_3
 
         Dim fs As FileStream = Nothing
         Dim bufferSize As Integer = 2048
@@ -696,7 +696,7 @@ Partial Public NotInheritable Class MainForm
                     ' to even, so 2.5 shows as 2. The value is not capped, so a stream longer than
                     ' QuotaBytesUsed shows more than 100.
                     Dim percent As Integer = Convert.ToInt32(Math.Round(CType(bytesWritten, Double) / CType(doc.QuotaBytesUsed, Double) * 100, 0))
-                    StatusLabel10.Text = My.Resources.Form1_WriteStream_1 & doc.Title & My.Resources.Form1_WriteStream_6 & percent.ToString() & My.Resources.Form1_WriteStream_7
+                    StatusStripLabel.Text = My.Resources.Form1_WriteStream_1 & doc.Title & My.Resources.Form1_WriteStream_6 & percent.ToString() & My.Resources.Form1_WriteStream_7
                 End If
 
             Loop While bytesread > 0
@@ -713,7 +713,7 @@ Partial Public NotInheritable Class MainForm
         End Try
 
         ' Resets the status text that the percent updates kept rewriting.
-        StatusLabel10.Text = Application.ProductName
+        StatusStripLabel.Text = Application.ProductName
 
     End Sub
 

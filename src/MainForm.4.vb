@@ -112,15 +112,15 @@ Partial Public NotInheritable Class MainForm
             node = node.Parent
         Loop
 
-        StatusLabel.Text = String.Empty
+        CurrentDirectoryLabel.Text = String.Empty
 
         For i As Integer = 1 To parts.Count
-            StatusLabel.Text = StatusLabel.Text & "" & parts(parts.Count - i)
+            CurrentDirectoryLabel.Text = CurrentDirectoryLabel.Text & "" & parts(parts.Count - i)
         Next
 
     End Sub
 
-    Private Sub OpenSelectedDocument(ByVal sender As Object, ByVal e As System.EventArgs) Handles AboutMenuItem.Click
+    Private Sub OpenSelectedDocument(ByVal sender As Object, ByVal e As System.EventArgs) Handles AdvancedPropertiesMenuItem.Click
 
         If ItemList.SelectedItems.Count > 0 Then
 
@@ -137,7 +137,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnOpenSelectedDocumentClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveButton.Click
+    Private Sub OnOpenSelectedDocumentClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DownloadButton.Click
 
         If ItemList.SelectedItems.Count > 0 Then
             Dim doc As Google.Documents.Document = TryCast(ItemList.SelectedItems(0).Tag, Google.Documents.Document)
@@ -188,7 +188,7 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub AppendLog(ByVal message As String)
 
-        TextBox34.Text = TextBox34.Text & Now.ToString() & "" & message & ""
+        LogTextBox.Text = LogTextBox.Text & Now.ToString() & "" & message & ""
 
     End Sub
 
@@ -198,7 +198,7 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub SetProductTitle(ByVal sender As Object, ByVal e As System.EventArgs) Handles ItemList.DragLeave
 
-        StatusLabel10.Text = Application.ProductName
+        StatusStripLabel.Text = Application.ProductName
 
     End Sub
 
@@ -209,7 +209,7 @@ Partial Public NotInheritable Class MainForm
         Else
             e.Effect = DragDropEffects.Copy
             Dim files As String() = CType(e.Data.GetData(DataFormats.FileDrop), String())
-            StatusLabel10.Text = "" & files.Count().ToString() & ""
+            StatusStripLabel.Text = "" & files.Count().ToString() & ""
         End If
 
     End Sub
@@ -257,20 +257,20 @@ Partial Public NotInheritable Class MainForm
     Private Sub SetButtonsEnabledBySelection(ByVal sender As Object, ByVal e As System.EventArgs) Handles ItemList.SelectedIndexChanged
 
         If ItemList.SelectedItems.Count > 0 Then
-            SaveButton.Enabled = True
+            DownloadButton.Enabled = True
         Else
-            SaveButton.Enabled = False
+            DownloadButton.Enabled = False
         End If
 
     End Sub
 
-    Private Sub OnRefreshFolderClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitMenuItem.Click
+    Private Sub OnRefreshFolderClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles UploadFileMenuItemAlt.Click
 
         EditDocumentProperties()
 
     End Sub
 
-    Private Sub OnRenameMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CopyMenuItem.Click
+    Private Sub OnRenameMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles UploadFolderMenuItemAlt.Click
 
         ShowRenameDialog()
 
@@ -296,13 +296,13 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnRenameButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SortMenuItem.Click
+    Private Sub OnRenameButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles UploadFolderMenuItem.Click
 
         ShowRenameDialog()
 
     End Sub
 
-    Private Sub OnTreeDocumentOpen(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenButton.Click
+    Private Sub OnTreeDocumentOpen(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshButton.Click
 
         Dim x As Google.Documents.Document
 
@@ -370,14 +370,14 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnShowSearchPanelClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteMenuItem.Click
+    Private Sub OnShowSearchPanelClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FindMenuItem.Click
 
-        ButtonPanel.Visible = True
-        PathTextBox.Select()
+        SearchPanel.Visible = True
+        SearchTextBox.Select()
 
     End Sub
 
-    Private Sub OnSearchClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseButton.Click
+    Private Sub OnSearchClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SearchButton.Click
 
         LoadFolderTab()
 
@@ -423,7 +423,7 @@ Partial Public NotInheritable Class MainForm
         resultList.SmallImageList = IconList
         resultList.LargeImageList = IconList
         resultList.FullRowSelect = True
-        resultList.ContextMenuStrip = ContextMenu20
+        resultList.ContextMenuStrip = SearchResultsContextMenu
 
         documentsGroup = New ListViewGroup("", "")
         spreadsheetGroup = New ListViewGroup("", "")
@@ -441,17 +441,17 @@ Partial Public NotInheritable Class MainForm
         AddHandler resultList.ColumnClick, AddressOf OnColumnClick
 
         ' Every search adds a new tab titled with the search text. Earlier result tabs are kept.
-        Dim resultTab As New TabPage(PathTextBox.Text)
+        Dim resultTab As New TabPage(SearchTextBox.Text)
         resultTab.Controls.Add(resultList)
-        TabControl15.TabPages.Add(resultTab)
+        TabControl.TabPages.Add(resultTab)
 
         query = New Google.GData.Documents.DocumentsListQuery
 
         ' Unchecked searches by title; checked runs a full query with the same text.
-        If Not HiddenCheck.Checked Then
-            query.Title = PathTextBox.Text
+        If Not SearchContentsCheckBox.Checked Then
+            query.Title = SearchTextBox.Text
         Else
-            query.Query = PathTextBox.Text
+            query.Query = SearchTextBox.Text
         End If
 
         feed = _documentService.GetService().Query(query)
@@ -469,7 +469,7 @@ Partial Public NotInheritable Class MainForm
             resultList.Items.Add(item)
         Next
 
-        TabControl15.SelectedTab = resultTab
+        TabControl.SelectedTab = resultTab
 
         Me.Cursor = Cursors.Default
 
@@ -529,9 +529,9 @@ Partial Public NotInheritable Class MainForm
 
     End Function
 
-    Private Sub OnHideSearchPanelClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles LogoBox.Click
+    Private Sub OnHideSearchPanelClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseSearchPictureBox.Click
 
-        ButtonPanel.Visible = False
+        SearchPanel.Visible = False
 
     End Sub
 
@@ -540,31 +540,31 @@ Partial Public NotInheritable Class MainForm
         If Not IsNothing(FileTree.SelectedNode) Then
 
             If Not IsNothing(FileTree.SelectedNode.Tag) Then
-                FolderMenuItem3.Enabled = True
-                PropertiesItem.Enabled = True
-                MenuItem01.Enabled = True
-                MenuItem23.Enabled = True
-                MenuItem26.Enabled = True
-                FolderMenuItem4.Enabled = True
+                DeleteCollectionMenuItem.Enabled = True
+                ViewParentCollectionsMenuItem.Enabled = True
+                RenameCollectionMenuItem.Enabled = True
+                ShareCollectionMenuItem.Enabled = True
+                ViewCollectionSharingMenuItem.Enabled = True
+                ExportCollectionMenuItem.Enabled = True
             Else
-                FolderMenuItem3.Enabled = False
-                PropertiesItem.Enabled = False
-                MenuItem01.Enabled = False
-                MenuItem23.Enabled = False
-                MenuItem26.Enabled = False
-                FolderMenuItem4.Enabled = False
+                DeleteCollectionMenuItem.Enabled = False
+                ViewParentCollectionsMenuItem.Enabled = False
+                RenameCollectionMenuItem.Enabled = False
+                ShareCollectionMenuItem.Enabled = False
+                ViewCollectionSharingMenuItem.Enabled = False
+                ExportCollectionMenuItem.Enabled = False
             End If
 
         Else
 
-            PropertiesItem.Enabled = False
-            MenuItem01.Enabled = False
+            ViewParentCollectionsMenuItem.Enabled = False
+            RenameCollectionMenuItem.Enabled = False
 
         End If
 
     End Sub
 
-    Private Sub OnEditPropertiesClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReloadMenuItem.Click
+    Private Sub OnEditPropertiesClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RenameFileMenuItem.Click
 
         If ItemList.SelectedItems.Count > 0 Then
 
@@ -621,7 +621,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveMenuItem.Click
+    Private Sub OnSettingsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SettingsMenuItem.Click
 
         Dim settings As New SettingsForm(_documentService)
         settings.ShowDialog()
@@ -629,7 +629,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnTrayIconDoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenFolderItem.Click
+    Private Sub OnTrayIconDoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RestoreMenuItem.Click
 
         RestoreFromTray()
 
@@ -646,7 +646,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnExitClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenMenuItem.Click
+    Private Sub OnExitClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitMenuItem.Click
 
         Application.Exit()
 
@@ -677,7 +677,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnHelpClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewFileItem.Click
+    Private Sub OnHelpClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles HelpAndSupportMenuItem.Click
 
         Dim helpUrl As String
         Dim service As New gExplore.com.velnemex.www.gExplore
@@ -690,7 +690,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnDeleteClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FolderMenuItem3.Click
+    Private Sub OnDeleteClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteCollectionMenuItem.Click
 
         ' This assumes a node is selected; SelectedNode is read without a check.
         If Not IsNothing(FileTree.SelectedNode.Tag) Then
@@ -736,13 +736,13 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnCreateMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SettingsItem.Click
+    Private Sub OnCreateMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RemoveFromCollectionMenuItem.Click
 
         DeleteSelectedDocuments()
 
     End Sub
 
-    Private Sub OnSharingClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FolderMenuItem4.Click
+    Private Sub OnSharingClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExportCollectionMenuItem.Click
 
         Dim folder As Google.Documents.Document = TryCast(FileTree.SelectedNode.Tag, Google.Documents.Document)
         Dim exportForm As New ExportOptionsForm(_documentService, folder)
@@ -751,7 +751,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnNewFolderClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem03.Click
+    Private Sub OnNewFolderClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewCollectionMenuItem.Click
 
         If Not IsNothing(FileTree.SelectedNode) Then
 
@@ -787,13 +787,13 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnRefreshClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem05.Click
+    Private Sub OnRefreshClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RefreshCollectionsMenuItem.Click
 
         LoadDocumentTree()
 
     End Sub
 
-    Private Sub OnStarToggleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem07.Click
+    Private Sub OnStarToggleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles StarredMenuItem.Click
 
         Dim doc As Google.Documents.Document
         Dim item As ListViewItem

@@ -7,7 +7,7 @@ Imports Google.Documents
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub OnFolderSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem06.Click
+    Private Sub OnFolderSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshDocumentsMenuItem.Click
 
         ' With no node selected, the folder contents are loaded with Nothing.
         If Not IsNothing(FileTree.SelectedNode) Then
@@ -24,7 +24,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnDocumentActivated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DetailsMenuItem.Click
+    Private Sub OnDocumentActivated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewFileCollectionsMenuItem.Click
 
         If (ItemList.SelectedItems.Count > 0) Then
 
@@ -64,7 +64,7 @@ Partial Public Class MainForm
     End Sub
 
 
-    Private Sub OnRenameDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem01.Click
+    Private Sub OnRenameDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RenameCollectionMenuItem.Click
 
         If Not IsNothing(FileTree.SelectedNode) Then
 
@@ -113,13 +113,13 @@ Partial Public Class MainForm
             ' Return the node at the tree view's client location.
             Dim targetNode As TreeNode = FileTree.GetNodeAt(FileTree.PointToClient(New Point(e.X, e.Y)))
 
-            If Not IsNothing(targetNode) Then StatusLabel10.Text = "Moving " + items.Count.ToString + " file(s) to " + targetNode.Text + "..."
+            If Not IsNothing(targetNode) Then StatusStripLabel.Text = "Moving " + items.Count.ToString + " file(s) to " + targetNode.Text + "..."
 
         End If
 
     End Sub
 
-    Private Sub CopySelectedNames(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem12.Click
+    Private Sub CopySelectedNames(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyNamesMenuItem.Click
 
         Try
 
@@ -156,7 +156,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnDeleteMenuClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem14.Click
+    Private Sub OnDeleteMenuClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteFileMenuItem.Click
 
         Call Me.DeleteSelectedDocuments2()
 
@@ -187,7 +187,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnListKeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PathTextBox.KeyDown
+    Private Sub OnListKeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SearchTextBox.KeyDown
 
         If (e.KeyCode = Keys.Enter) Then
 
@@ -200,13 +200,13 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnTabRightClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TabControl15.MouseUp
+    Private Sub OnTabRightClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TabControl.MouseUp
 
         If (e.Button = Windows.Forms.MouseButtons.Right) Then
 
-            For index As Integer = 0 To TabControl15.TabCount - 1
+            For index As Integer = 0 To TabControl.TabCount - 1
 
-                Dim tabRect As Rectangle = TabControl15.GetTabRect(index)
+                Dim tabRect As Rectangle = TabControl.GetTabRect(index)
 
                 If (tabRect.Contains(e.Location)) Then
 
@@ -214,8 +214,8 @@ Partial Public Class MainForm
                     ' is stored before the menu is shown so the close handler knows which page to
                     ' dispose.
                     If (index > 0) Then
-                        _currentTabPage = TabControl15.TabPages(index)
-                        ContextMenu17.Show(TabControl15.TabPages(index), e.Location, ToolStripDropDownDirection.Default)
+                        _currentTabPage = TabControl.TabPages(index)
+                        SearchTabContextMenu.Show(TabControl.TabPages(index), e.Location, ToolStripDropDownDirection.Default)
                     End If
 
                 End If
@@ -226,7 +226,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnCloseTabClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem18.Click
+    Private Sub OnCloseTabClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseTabMenuItem.Click
 
         ' This disposes the page recorded by the last right-click in OnTabRightClick. It depends
         ' on that handler having set _currentTabPage before this menu could open.
@@ -234,22 +234,22 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnCloseAllTabs(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem19.Click
+    Private Sub OnCloseAllTabs(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseAllTabsMenuItem.Click
 
         ' Each pass disposes the page at index 1, because disposing a page removes it and the
         ' later pages shift down into that slot. The loop runs Count - 1 times, so only tab 0
         ' stays. For example, with 4 tabs it runs 3 times and each pass removes whatever page is
         ' second.
-        For index As Integer = 1 To TabControl15.TabPages.Count - 1
-            TabControl15.TabPages(1).Dispose()
+        For index As Integer = 1 To TabControl.TabPages.Count - 1
+            TabControl.TabPages(1).Dispose()
         Next index
 
     End Sub
 
-    Private Sub OnOpenSelectedItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem21.Click
+    Private Sub OnOpenSelectedItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchResultOpenInBrowserMenuItem.Click
 
         ' This handler expects the first control on every tab page to be the ListView.
-        Dim listView As ListView = TabControl15.SelectedTab.Controls(0)
+        Dim listView As ListView = TabControl.SelectedTab.Controls(0)
 
         If listView.SelectedItems.Count > 0 Then
 
@@ -271,7 +271,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnChangeSharing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem22.Click
+    Private Sub OnChangeSharing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShareMenuItem.Click
 
         If ItemList.SelectedItems.Count > 0 Then
 
@@ -299,7 +299,7 @@ Partial Public Class MainForm
 
     End Function
 
-    Private Sub OnChangeFolderSharing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem23.Click
+    Private Sub OnChangeFolderSharing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShareCollectionMenuItem.Click
 
         If Not IsNothing(FileTree.SelectedNode) Then
 
@@ -314,7 +314,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnViewItemPermissions(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem24.Click
+    Private Sub OnViewItemPermissions(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewSharingMenuItem.Click
 
         If ItemList.SelectedItems.Count > 0 Then
 
@@ -327,7 +327,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnViewFolderPermissions(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem26.Click
+    Private Sub OnViewFolderPermissions(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewCollectionSharingMenuItem.Click
 
         If (Not IsNothing(FileTree.SelectedNode)) Then
 
@@ -340,7 +340,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnOptionsClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem29.Click
+    Private Sub OnOptionsClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OptionsMenuItem.Click
 
         Call Me.ShowOptionsDialog()
 
@@ -362,40 +362,40 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnSynchronizeClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtraMenuItem1.Click
+    Private Sub OnSynchronizeClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckForNewerVersionMenuItem.Click
         KindleSender.CheckForUpdates(Me, False, Me._documentService)
     End Sub
 
-    Private Sub OnDecryptFileClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtraMenuItem2.Click
+    Private Sub OnDecryptFileClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DecryptFileMenuItem.Click
         Dim decryptForm As New gExplore.DecryptFile
         decryptForm.ShowDialog()
         decryptForm.Dispose()
     End Sub
 
-    Private Sub OnToggleFolderPane(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExtraMenuItem3.Click
+    Private Sub OnToggleFolderPane(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewLogMenuItem.Click
 
         ' The Checked value is read before it is flipped, so the pane's visibility and the check
         ' mark end up matching.
-        Panel33.Visible = (Not ExtraMenuItem3.Checked)
-        ExtraMenuItem3.Checked = (Not ExtraMenuItem3.Checked)
+        LogPanel.Visible = (Not ViewLogMenuItem.Checked)
+        ViewLogMenuItem.Checked = (Not ViewLogMenuItem.Checked)
 
     End Sub
 
     Private Sub SetFolderPaneVisible(ByVal visible As Boolean)
 
-        Panel33.Visible = visible
-        ExtraMenuItem3.Checked = visible
+        LogPanel.Visible = visible
+        ViewLogMenuItem.Checked = visible
 
     End Sub
 
-    Private Sub OnToggleGroups(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem37.Click
+    Private Sub OnToggleGroups(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewByFileTypeMenuItem.Click
 
-        ItemList.ShowGroups = Not MenuItem37.Checked
-        MenuItem37.Checked = (Not MenuItem37.Checked)
+        ItemList.ShowGroups = Not ViewByFileTypeMenuItem.Checked
+        ViewByFileTypeMenuItem.Checked = (Not ViewByFileTypeMenuItem.Checked)
 
     End Sub
 
-    Private Sub OnSelectAll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem40.Click
+    Private Sub OnSelectAll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AllMenuItem.Click
 
         For Each item As ListViewItem In ItemList.Items
             item.Selected = True
@@ -403,7 +403,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnDeselectAll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem41.Click
+    Private Sub OnDeselectAll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NoneMenuItem.Click
 
         For Each item As ListViewItem In ItemList.Items
             item.Selected = False
@@ -411,44 +411,44 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnHideFolderPane(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox44.Click
+    Private Sub OnHideFolderPane(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseLogPanelPictureBox.Click
         Me.SetFolderPaneVisible(False)
     End Sub
 
     Private Sub OnResetStatusText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileTree.DragLeave
 
-        StatusLabel10.Text = Application.ProductName
+        StatusStripLabel.Text = Application.ProductName
 
     End Sub
 
-    Private Sub OnContextMenuOpening2(ByVal sender As System.Object, ByVal e As CancelEventArgs) Handles ContextMenu20.Opening
+    Private Sub OnContextMenuOpening2(ByVal sender As System.Object, ByVal e As CancelEventArgs) Handles SearchResultsContextMenu.Opening
 
-        Dim listView As ListView = TabControl15.SelectedTab.Controls(0)
+        Dim listView As ListView = TabControl.SelectedTab.Controls(0)
 
         ' If the user clicked on a right-click and the listview has things selected...
 
         If listView.SelectedItems.Count > 0 Then
-            MenuItem21.Enabled = True
-            MenuItem46.Enabled = True
-            MenuItem47.Enabled = True
-            MenuItem48.Enabled = True
-            MenuItem50.Enabled = True
-            MenuItem52.Enabled = True
+            SearchResultOpenInBrowserMenuItem.Enabled = True
+            DownloadMenuItem.Enabled = True
+            SearchShareMenuItem.Enabled = True
+            SearchViewSharingMenuItem.Enabled = True
+            ViewCollectionsMenuItem.Enabled = True
+            SearchDeleteFileMenuItem.Enabled = True
         Else
-            MenuItem21.Enabled = False
-            MenuItem46.Enabled = False
-            MenuItem47.Enabled = False
-            MenuItem48.Enabled = False
-            MenuItem50.Enabled = False
-            MenuItem52.Enabled = False
+            SearchResultOpenInBrowserMenuItem.Enabled = False
+            DownloadMenuItem.Enabled = False
+            SearchShareMenuItem.Enabled = False
+            SearchViewSharingMenuItem.Enabled = False
+            ViewCollectionsMenuItem.Enabled = False
+            SearchDeleteFileMenuItem.Enabled = False
         End If
 
     End Sub
 
-    Private Sub OnViewSelectedDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem46.Click
+    Private Sub OnViewSelectedDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownloadMenuItem.Click
 
         ' Get the currently selected tab
-        Dim listView As ListView = TabControl15.SelectedTab.Controls(0)
+        Dim listView As ListView = TabControl.SelectedTab.Controls(0)
 
         If listView.SelectedItems.Count > 0 Then
 
@@ -466,10 +466,10 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnShareSelectedDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem47.Click
+    Private Sub OnShareSelectedDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchShareMenuItem.Click
 
         ' Get the currently selected tab
-        Dim listView As ListView = TabControl15.SelectedTab.Controls(0)
+        Dim listView As ListView = TabControl.SelectedTab.Controls(0)
 
 
         If listView.SelectedItems.Count > 0 Then
@@ -486,10 +486,10 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnPermissionsForSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem48.Click
+    Private Sub OnPermissionsForSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchViewSharingMenuItem.Click
 
         ' Get the currently selected tab
-        Dim listView As ListView = TabControl15.SelectedTab.Controls(0)
+        Dim listView As ListView = TabControl.SelectedTab.Controls(0)
 
 
         If listView.SelectedItems.Count > 0 Then
@@ -509,10 +509,10 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnOpenSelectedDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem50.Click
+    Private Sub OnOpenSelectedDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewCollectionsMenuItem.Click
 
         ' Get the currently selected tab
-        Dim listView As ListView = TabControl15.SelectedTab.Controls(0)
+        Dim listView As ListView = TabControl.SelectedTab.Controls(0)
 
         If listView.SelectedItems.Count > 0 Then
 
@@ -551,10 +551,10 @@ Partial Public Class MainForm
 
     End Function
 
-    Private Sub OnDeleteListSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem52.Click
+    Private Sub OnDeleteListSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchDeleteFileMenuItem.Click
 
         ' Get the currently selected tab
-        Dim listView As ListView = TabControl15.SelectedTab.Controls(0)
+        Dim listView As ListView = TabControl.SelectedTab.Controls(0)
 
         If listView.SelectedItems.Count > 0 Then
 
@@ -579,7 +579,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnMoveToFolder(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem54.Click
+    Private Sub OnMoveToFolder(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendToKindleMenuItem.Click
 
         If ItemList.SelectedItems.Count > 0 Then
 
@@ -653,23 +653,23 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnDownloadDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem55.Click
+    Private Sub OnDownloadDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UploadNewVersionMenuItem.Click
 
         If ItemList.SelectedItems.Count > 0 Then
 
             Dim document As Google.Documents.Document = ItemList.SelectedItems(0).Tag
 
-            OpenFileDialog56.FileName = document.DocumentEntry.Title.Text
+            OpenFileDialog.FileName = document.DocumentEntry.Title.Text
             ' Only an existing file can be chosen, so the upload always gets a readable path.
-            OpenFileDialog56.CheckFileExists = True
-            OpenFileDialog56.CheckPathExists = True
-            OpenFileDialog56.ShowReadOnly = False
-            OpenFileDialog56.Title = "Choose File"
-            OpenFileDialog56.Filter = "All Files|*.*"
+            OpenFileDialog.CheckFileExists = True
+            OpenFileDialog.CheckPathExists = True
+            OpenFileDialog.ShowReadOnly = False
+            OpenFileDialog.Title = "Choose File"
+            OpenFileDialog.Filter = "All Files|*.*"
 
-            If OpenFileDialog56.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If OpenFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
 
-                Me.UpdateDocumentContent(document.DocumentEntry, OpenFileDialog56.FileName)
+                Me.UpdateDocumentContent(document.DocumentEntry, OpenFileDialog.FileName)
                 MsgBox("File successfully uploaded to the server", MsgBoxStyle.Information)
 
             End If
@@ -722,7 +722,7 @@ Partial Public Class MainForm
         Return updatedEntry
     End Function
 
-    Private Sub OnEditSelectedDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PropertiesItem.Click
+    Private Sub OnEditSelectedDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewParentCollectionsMenuItem.Click
 
         If Not IsNothing(FileTree.SelectedNode) Then
 
@@ -740,7 +740,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnContactUsClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem30.Click, EmailPictureBox.Click
+    Private Sub OnContactUsClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContactUsMenuItem.Click, EmailPictureBox.Click
 
         Try
 
@@ -779,7 +779,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnExportFolderListing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ListMenuItem19.Click
+    Private Sub OnExportFolderListing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownloadDirectoryListingMenuItem.Click
 
         Dim defaultName As String = "Google_Docs_Files"
 
@@ -824,7 +824,7 @@ Partial Public Class MainForm
         Me.ShowAccountDialog()
     End Sub
 
-    Private Sub OnAboutClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SortBySizeItem.Click
+    Private Sub OnAboutClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutMenuItem.Click
         Dim aboutForm As New About
         aboutForm.ShowDialog()
         aboutForm.Dispose()

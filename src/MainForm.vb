@@ -9,98 +9,32 @@ Partial Public NotInheritable Class MainForm
     Friend WithEvents TitleColumnHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents MainMenuStrip As System.Windows.Forms.MenuStrip
     Friend WithEvents MainMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SettingsMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuSeparator2 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents RefreshButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents MenuSeparator3 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents DownloadButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents MainSplitContainer As System.Windows.Forms.SplitContainer
     Friend WithEvents LeftPanel As System.Windows.Forms.Panel
-    Friend WithEvents CurrentDirectoryLabel As System.Windows.Forms.Label
-    Friend WithEvents UploadDropDownButton As System.Windows.Forms.ToolStripDropDownButton
-    Friend WithEvents UploadFileMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents UploadFolderMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuSeparator5 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents AdvancedPropertiesMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuSeparator6 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents SpaceUsedColumnHeader As System.Windows.Forms.ColumnHeader
     Friend WithEvents ExtraMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents UploadFileMenuItemAlt As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents UploadFolderMenuItemAlt As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuSeparator7 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents SearchMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FindMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SearchPanel As System.Windows.Forms.Panel
-    Friend WithEvents SearchButton As System.Windows.Forms.Button
-    Friend WithEvents SearchTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents SearchLabel As System.Windows.Forms.Label
-    Friend WithEvents SearchContentsCheckBox As System.Windows.Forms.CheckBox
-    Friend WithEvents CloseSearchPictureBox As System.Windows.Forms.PictureBox
-    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
-    Friend WithEvents ViewFileCollectionsMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FoldersContextMenu As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents RestoreMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuSeparator8 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ExitMenuItemAlt As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents HelpAndSupportMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents DeleteCollectionMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents RemoveFromCollectionMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ExportCollectionMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuSeparator10 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents NewCollectionMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuSeparator11 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents RefreshCollectionsMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents RefreshDocumentsMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents StarredMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents RenameCollectionMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents StatusStrip As System.Windows.Forms.StatusStrip
     Friend WithEvents DocumentTitleMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuSeparator12 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents DeleteFileMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents TabControl As System.Windows.Forms.TabControl
-    Friend WithEvents TabPage As System.Windows.Forms.TabPage
-    Friend WithEvents SearchTabContextMenu As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents CloseTabMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents CloseAllTabsMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SearchResultsContextMenu As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents SearchResultOpenInBrowserMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ShareMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ShareCollectionMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewSharingMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuSeparator4 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ViewCollectionSharingMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuSeparator13 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolsMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PermissionsAuditMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents CheckForNewerVersionMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuSeparator14 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents DecryptFileMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents LogPanel As System.Windows.Forms.Panel
-    Friend WithEvents LogTextBox As System.Windows.Forms.TextBox
-    Friend WithEvents ViewLogMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewByFileTypeMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuSeparator15 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents SelectMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents AllMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents NoneMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Panel2 As System.Windows.Forms.Panel
     Friend WithEvents Panel3 As System.Windows.Forms.Panel
-    Friend WithEvents CloseLogPanelPictureBox As System.Windows.Forms.PictureBox
     Friend WithEvents MenuSeparator16 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents DownloadMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SearchShareMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SearchViewSharingMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuSeparator17 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ViewCollectionsMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuSeparator18 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents SearchDeleteFileMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuSeparator19 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents SendToKindleMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents UploadNewVersionMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents OpenFileDialog As System.Windows.Forms.OpenFileDialog
-    Friend WithEvents ViewParentCollectionsMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuSeparator20 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents DownloadDirectoryListingMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SaveFileDialog As System.Windows.Forms.SaveFileDialog
     Friend WithEvents FileSizeAuditMenuItem As System.Windows.Forms.ToolStripMenuItem
 

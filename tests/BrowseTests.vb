@@ -83,8 +83,8 @@ Public Class BrowseTests
                  Assert.Equal("8 B", items(0).SubItems(2).Text)
                  Assert.Same(List(form).Groups(0), items(0).Group)
                  Assert.Same(List(form).Groups(1), items(1).Group)
-                 Assert.Equal(form.StatusLabel.Text, Global.gExplore.My.Resources.Form1_OnlineStorage & "WorkReports")
-                 Assert.Equal("2" & Global.gExplore.My.Resources.Form1_UpdateFileListing_14, form.StatusLabel10.Text)
+                 Assert.Equal(form.CurrentDirectoryLabel.Text, Global.gExplore.My.Resources.Form1_OnlineStorage & "WorkReports")
+                 Assert.Equal("2" & Global.gExplore.My.Resources.Form1_UpdateFileListing_14, form.StatusStripLabel.Text)
 
                  Tree(form).SelectedNode = Tree(form).Nodes(0)
                  Assert.Equal(0, List(form).Items.Count)
@@ -121,15 +121,15 @@ Public Class BrowseTests
                  Tree(form).SelectedNode = Tree(form).Nodes(0).Nodes(0)
 
                  AddFile(store, "late.txt", "added after the start", work)
-                 form.MenuItem06.PerformClick()
+                 form.RefreshDocumentsMenuItem.PerformClick()
                  Assert.Equal("late.txt", List(form).Items(0).Text)
 
                  AddFile(store, "later.txt", "and another", work)
-                 form.OpenButton.PerformClick()
+                 form.RefreshButton.PerformClick()
                  Assert.Equal(2, List(form).Items.Count)
 
                  AddFolder(store, "New")
-                 form.MenuItem05.PerformClick()
+                 form.RefreshCollectionsMenuItem.PerformClick()
                  Assert.Equal(2, Tree(form).Nodes(0).Nodes.Count)
                  form.Close()
              End Sub)
@@ -146,14 +146,14 @@ Public Class BrowseTests
                  Tree(form).SelectedNode = Tree(form).Nodes(0).Nodes(0)
 
                  Dim groupsShown As Boolean = List(form).ShowGroups
-                 form.MenuItem37.PerformClick()
+                 form.ViewByFileTypeMenuItem.PerformClick()
                  Assert.NotEqual(groupsShown, List(form).ShowGroups)
-                 form.MenuItem37.PerformClick()
+                 form.ViewByFileTypeMenuItem.PerformClick()
                  Assert.Equal(groupsShown, List(form).ShowGroups)
 
-                 form.MenuItem40.PerformClick()
+                 form.AllMenuItem.PerformClick()
                  Assert.Equal(2, List(form).SelectedItems.Count)
-                 form.MenuItem41.PerformClick()
+                 form.NoneMenuItem.PerformClick()
                  Assert.Equal(0, List(form).SelectedItems.Count)
                  form.Close()
              End Sub)

@@ -28,7 +28,7 @@ Public Class CollectionTests
                             CType(f, CollectionNameDialog).NameBox.Text = "Plans"
                             CType(f, CollectionNameDialog).OkButton.PerformClick()
                         End Sub)
-                 form.MenuItem03.PerformClick()
+                 form.NewCollectionMenuItem.PerformClick()
                  Dim made As Document = store.GetFolderContent(work).Entries.Single()
                  Assert.Equal("Plans", made.Title)
                  Assert.Equal(Document.DocumentType.Folder, made.Type)
@@ -39,7 +39,7 @@ Public Class CollectionTests
                             CType(f, CollectionNameDialog).NameBox.Text = "Top"
                             CType(f, CollectionNameDialog).OkButton.PerformClick()
                         End Sub)
-                 form.MenuItem03.PerformClick()
+                 form.NewCollectionMenuItem.PerformClick()
                  Dim top As Document = store.GetFolders().Entries.Single(Function(d) d.Title = "Top")
                  Assert.Empty(top.ParentFolders)
                  Assert.NotNull(Child(root, "Top"))
@@ -58,7 +58,7 @@ Public Class CollectionTests
                             CType(f, CollectionNameDialog).OkButton.PerformClick()
                             f.DialogResult = DialogResult.Cancel
                         End Sub, Reply(DialogResult.OK))
-                 form.MenuItem03.PerformClick()
+                 form.NewCollectionMenuItem.PerformClick()
                  Assert.Equal({"New collection", "Enter a name for the collection."}, Shown)
                  Assert.Empty(store.GetFolders().Entries)
                  Assert.Equal(0, Tree(form).Nodes(0).Nodes.Count)
@@ -77,10 +77,10 @@ Public Class CollectionTests
                             CType(f, RenameDocumentForm).TitleBox.Text = "Jobs"
                             CType(f, RenameDocumentForm).OkButton.PerformClick()
                         End Sub)
-                 form.MenuItem01.PerformClick()
+                 form.RenameCollectionMenuItem.PerformClick()
                  Assert.Equal("Jobs", store.Retrieve(work.ResourceId).Title)
                  Assert.Equal("Jobs", Tree(form).SelectedNode.Text)
-                 Assert.EndsWith("Jobs", form.StatusLabel.Text)
+                 Assert.EndsWith("Jobs", form.CurrentDirectoryLabel.Text)
                  Assert.Equal({"Rename collection"}, Shown)
                  form.Close()
              End Sub)
@@ -98,7 +98,7 @@ Public Class CollectionTests
                  Dim form As MainForm = OpenMainForm()
                  Tree(form).SelectedNode = Child(Tree(form).Nodes(0), "Work")
                  Answer(Reply(DialogResult.Yes))
-                 form.FolderMenuItem3.PerformClick()
+                 form.DeleteCollectionMenuItem.PerformClick()
                  For Each gone As Document In {work, old, a, b}
                      Assert.Null(store.Retrieve(gone.ResourceId))
                  Next
@@ -125,7 +125,7 @@ Public Class CollectionTests
                             CType(f, ExportOptionsForm).FolderBox.Text = target
                             CType(f, ExportOptionsForm).ExportButton.PerformClick()
                         End Sub, Reply(DialogResult.OK))
-                 form.FolderMenuItem4.PerformClick()
+                 form.ExportCollectionMenuItem.PerformClick()
                  Assert.Equal("alpha", File.ReadAllText(Path.Combine(target, "a.txt")))
                  Assert.Equal("beta", File.ReadAllText(Path.Combine(target, "b.txt")))
                  Assert.Equal(2, Directory.GetFileSystemEntries(target).Length)
@@ -154,7 +154,7 @@ Public Class CollectionTests
                             d.RemoveButton.PerformClick()
                             d.OkButton.PerformClick()
                         End Sub, Pick("B"))
-                 form.DetailsMenuItem.PerformClick()
+                 form.ViewFileCollectionsMenuItem.PerformClick()
                  Assert.Equal({"A"}, listed)
                  Assert.Equal({b.Self}, store.Retrieve(file.ResourceId).ParentFolders)
                  Assert.Equal(0, list.Items.Count)
@@ -178,7 +178,7 @@ Public Class CollectionTests
                             d.AddButton.PerformClick()
                             d.OkButton.PerformClick()
                         End Sub, Pick("A"))
-                 form.PropertiesItem.PerformClick()
+                 form.ViewParentCollectionsMenuItem.PerformClick()
                  Assert.Equal(0, listed)
                  Assert.Equal({a.Self}, store.Retrieve(c.ResourceId).ParentFolders)
                  Dim root As TreeNode = Tree(form).Nodes(0)
@@ -194,12 +194,12 @@ Public Class CollectionTests
                  Dim store As DocumentsRequest = NewStore()
                  AddFolder(store, "Work")
                  Dim form As MainForm = OpenMainForm()
-                 Dim items As ToolStripMenuItem() = {form.MenuItem01, form.FolderMenuItem3, form.FolderMenuItem4, form.MenuItem23, form.MenuItem26, form.PropertiesItem}
+                 Dim items As ToolStripMenuItem() = {form.RenameCollectionMenuItem, form.DeleteCollectionMenuItem, form.ExportCollectionMenuItem, form.ShareCollectionMenuItem, form.ViewCollectionSharingMenuItem, form.ViewParentCollectionsMenuItem}
                  Tree(form).SelectedNode = Tree(form).Nodes(0)
                  form.FolderContextMenu.Show(Tree(form), New Drawing.Point(5, 5))
                  form.FolderContextMenu.Close()
                  Assert.All(items, Sub(i) Assert.False(i.Enabled, i.Name))
-                 Assert.True(form.MenuItem03.Enabled)
+                 Assert.True(form.NewCollectionMenuItem.Enabled)
                  Tree(form).SelectedNode = Child(Tree(form).Nodes(0), "Work")
                  form.FolderContextMenu.Show(Tree(form), New Drawing.Point(5, 5))
                  form.FolderContextMenu.Close()

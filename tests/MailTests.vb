@@ -221,9 +221,9 @@ Public Class MailTests
                  AddFile(store, "kindle-note.txt", "note", folder)
                  Using smtp As New Receiver()
                      Dim form = ShowFolder("kindle-one.pdf", "kindle-note.txt")
-                     Assert.False(MenuEnabled(form, form.MenuItem54))
+                     Assert.False(MenuEnabled(form, form.SendToKindleMenuItem))
                      SelectFiles(form, "kindle-one.pdf", "kindle-two.pdf")
-                     Assert.True(MenuEnabled(form, form.MenuItem54))
+                     Assert.True(MenuEnabled(form, form.SendToKindleMenuItem))
                      Dim tabShown As Boolean
                      Answer(Reply(DialogResult.Yes),
                             Sub(f)
@@ -233,7 +233,7 @@ Public Class MailTests
                                 settings.OkButton.PerformClick()
                             End Sub,
                             Reply(DialogResult.OK))
-                     form.MenuItem54.PerformClick()
+                     form.SendToKindleMenuItem.PerformClick()
                      Assert.True(tabShown)
                      Assert.Equal({"You are currently not sharing files with a gWiz gExplore group. Would you like to share your files?", "gExplore Settings",
                                    "The selected file(s) were successfully submitted for sharing with reader."}, Shown)
@@ -243,7 +243,7 @@ Public Class MailTests
                      Assert.Contains("name=kindle-two.pdf", mail)
                      Shown.Clear()
                      Answer(Reply(DialogResult.OK))
-                     form.MenuItem54.PerformClick()
+                     form.SendToKindleMenuItem.PerformClick()
                      Assert.Equal({"The selected file(s) were successfully submitted for sharing with reader."}, Shown)
                      Assert.Contains("name=kindle-two.pdf", smtp.Messages(2)(1))
                      form.Close()
@@ -272,7 +272,7 @@ Public Class MailTests
                                 settings.PasswordBox.Text = "pw"
                                 settings.OkButton.PerformClick()
                             End Sub)
-                     form.SaveMenuItem.PerformClick()
+                     form.SettingsMenuItem.PerformClick()
                      Assert.False(groupBefore)
                      Assert.True(groupAfter)
                      Dim kept As New List(Of Object)
@@ -286,7 +286,7 @@ Public Class MailTests
                                 settings.TestMailButton.PerformClick()
                                 settings.DialogResult = DialogResult.Cancel
                             End Sub, Reply(DialogResult.Yes), Reply(DialogResult.OK))
-                     form.MenuItem29.PerformClick()
+                     form.OptionsMenuItem.PerformClick()
                      Assert.Equal(New Object() {True, True, "127.0.0.1", CStr(smtp.Port), True, True, "mailer", "pw"}, kept)
                      Assert.Equal({"gExplore Settings", "gExplore Settings", "Send a gExplore Test email to " & UserName & "?",
                                    "Test mail has been sent to " & UserName & ". If you do not receive the email please verify your mail settings and try again."}, Shown)

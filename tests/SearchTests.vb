@@ -4,10 +4,10 @@ Public Class SearchTests
 
     ' Runs a search for text as the user would: Find, type, then the Search button.
     Private Shared Function Search(ByVal form As MainForm, ByVal text As String) As ListView
-        form.DeleteMenuItem.PerformClick()
-        form.PathTextBox.Text = text
-        form.CloseButton.PerformClick()
-        Return CType(form.TabControl15.SelectedTab.Controls(0), ListView)
+        form.FindMenuItem.PerformClick()
+        form.SearchTextBox.Text = text
+        form.SearchButton.PerformClick()
+        Return CType(form.TabControl.SelectedTab.Controls(0), ListView)
     End Function
 
     Private Shared Function Titles(ByVal list As ListView) As String()
@@ -23,11 +23,11 @@ Public Class SearchTests
         OnUi(Sub()
                  NewStore()
                  Dim form = OpenMainForm()
-                 form.DeleteMenuItem.PerformClick()
-                 Assert.True(form.ButtonPanel.Visible)
-                 Assert.Same(form.PathTextBox, form.ActiveControl)
-                 Invoke(form.LogoBox, "OnClick", EventArgs.Empty)
-                 Assert.False(form.ButtonPanel.Visible)
+                 form.FindMenuItem.PerformClick()
+                 Assert.True(form.SearchPanel.Visible)
+                 Assert.Same(form.SearchTextBox, form.ActiveControl)
+                 Invoke(form.CloseSearchPictureBox, "OnClick", EventArgs.Empty)
+                 Assert.False(form.SearchPanel.Visible)
                  form.Close()
              End Sub)
     End Sub
@@ -41,16 +41,16 @@ Public Class SearchTests
                  AddFile(store, "other.doc", "nothing")
                  Dim form = OpenMainForm()
                  Dim byTitle = Search(form, "budget")
-                 Assert.Equal("budget", form.TabControl15.SelectedTab.Text)
+                 Assert.Equal("budget", form.TabControl.SelectedTab.Text)
                  Assert.Equal({"Budget 2024.xls"}, Titles(byTitle))
                  Assert.Equal(3, byTitle.Items(0).ImageIndex)
 
-                 form.HiddenCheck.Checked = True
-                 Invoke(form, "OnListKeyDown", form.PathTextBox, New KeyEventArgs(Keys.Enter))
-                 Dim byContent = CType(form.TabControl15.SelectedTab.Controls(0), ListView)
+                 form.SearchContentsCheckBox.Checked = True
+                 Invoke(form, "OnListKeyDown", form.SearchTextBox, New KeyEventArgs(Keys.Enter))
+                 Dim byContent = CType(form.TabControl.SelectedTab.Controls(0), ListView)
                  Assert.Equal({"Budget 2024.xls", "notes.txt"}, Titles(byContent))
                  Assert.Equal(2, byContent.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "notes.txt").ImageIndex)
-                 Assert.Equal(3, form.TabControl15.TabCount)
+                 Assert.Equal(3, form.TabControl.TabCount)
                  form.Close()
              End Sub)
     End Sub
@@ -63,10 +63,10 @@ Public Class SearchTests
                  Dim form = OpenMainForm()
                  Dim list = Search(form, "plan")
                  Invoke(form, "OnContextMenuOpening2", Nothing, New CancelEventArgs())
-                 Assert.False(form.MenuItem21.Enabled Or form.MenuItem46.Enabled Or form.MenuItem47.Enabled Or form.MenuItem48.Enabled Or form.MenuItem50.Enabled Or form.MenuItem52.Enabled)
+                 Assert.False(form.SearchResultOpenInBrowserMenuItem.Enabled Or form.DownloadMenuItem.Enabled Or form.SearchShareMenuItem.Enabled Or form.SearchViewSharingMenuItem.Enabled Or form.ViewCollectionsMenuItem.Enabled Or form.SearchDeleteFileMenuItem.Enabled)
                  list.Items(0).Selected = True
                  Invoke(form, "OnContextMenuOpening2", Nothing, New CancelEventArgs())
-                 Assert.True(form.MenuItem21.Enabled And form.MenuItem46.Enabled And form.MenuItem47.Enabled And form.MenuItem48.Enabled And form.MenuItem50.Enabled And form.MenuItem52.Enabled)
+                 Assert.True(form.SearchResultOpenInBrowserMenuItem.Enabled And form.DownloadMenuItem.Enabled And form.SearchShareMenuItem.Enabled And form.SearchViewSharingMenuItem.Enabled And form.ViewCollectionsMenuItem.Enabled And form.SearchDeleteFileMenuItem.Enabled)
                  form.Close()
              End Sub)
     End Sub
@@ -81,7 +81,7 @@ Public Class SearchTests
                  SelectResult(list, "plan.txt")
                  Dim target = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".txt")
                  Answer(ChooseFile(target), Reply(DialogResult.OK))
-                 form.MenuItem46.PerformClick()
+                 form.DownloadMenuItem.PerformClick()
                  Assert.Equal("the plan", File.ReadAllText(target))
                  Assert.Equal("The file was saved to " & target & ".", Shown.Last())
                  form.Close()
@@ -108,8 +108,8 @@ Public Class SearchTests
                             Next
                             f.Close()
                         End Sub)
-                 form.MenuItem47.PerformClick()
-                 form.MenuItem48.PerformClick()
+                 form.SearchShareMenuItem.PerformClick()
+                 form.SearchViewSharingMenuItem.PerformClick()
                  Assert.Equal({UserName & " owner", "ann@example.com reader"}, rows)
                  Assert.Equal({"Share file plan.txt", "Sharing of file plan.txt"}, Shown)
                  form.Close()
@@ -134,7 +134,7 @@ Public Class SearchTests
                  Try
                      Dim form = OpenMainForm()
                      SelectResult(Search(form, "plan"), "plan.txt")
-                     form.MenuItem21.PerformClick()
+                     form.SearchResultOpenInBrowserMenuItem.PerformClick()
                      Dim until = Now.AddSeconds(10)
                      While Not File.Exists(opened) AndAlso Now < until
                          Threading.Thread.Sleep(50)
@@ -158,7 +158,7 @@ Public Class SearchTests
                  ' Deleting the selected collection leaves no node selected.
                  Tree(form).SelectedNode = Tree(form).Nodes(0).Nodes(0)
                  Answer(Reply(DialogResult.Yes))
-                 form.FolderMenuItem3.PerformClick()
+                 form.DeleteCollectionMenuItem.PerformClick()
                  Assert.Null(Tree(form).SelectedNode)
                  Dim list = Search(form, "plan")
                  SelectResult(list, "plan.txt")
@@ -167,7 +167,7 @@ Public Class SearchTests
                             opened = f
                             f.DialogResult = DialogResult.Cancel
                         End Sub)
-                 form.MenuItem50.PerformClick()
+                 form.ViewCollectionsMenuItem.PerformClick()
                  Assert.IsType(Of DocumentPropertiesDialog)(opened)
                  form.Close()
              End Sub)
@@ -187,7 +187,7 @@ Public Class SearchTests
                  Next
                  store.Service.Delete(gone.DocumentEntry, True)
                  Answer(Reply(DialogResult.Yes), Reply(DialogResult.Yes))
-                 form.MenuItem52.PerformClick()
+                 form.SearchDeleteFileMenuItem.PerformClick()
                  Assert.Equal({"Are you sure you want to permanently delete 3 file(s)?", "Error deleting plan b.txt. Continue with next file?"}, Shown)
                  Assert.Null(store.Retrieve(first.ResourceId))
                  Assert.Null(store.Retrieve(last.ResourceId))
@@ -204,14 +204,14 @@ Public Class SearchTests
                  Search(form, "a")
                  Search(form, "b")
                  Search(form, "c")
-                 Dim tabs = form.TabControl15
+                 Dim tabs = form.TabControl
                  Dim where = tabs.GetTabRect(2)
                  Invoke(form, "OnTabRightClick", tabs, New MouseEventArgs(MouseButtons.Right, 1, where.X + 2, where.Y + 2, 0))
-                 Assert.True(form.ContextMenu17.Visible)
-                 form.MenuItem18.PerformClick()
-                 form.ContextMenu17.Close()
+                 Assert.True(form.SearchTabContextMenu.Visible)
+                 form.CloseTabMenuItem.PerformClick()
+                 form.SearchTabContextMenu.Close()
                  Assert.Equal({"a", "c"}, tabs.TabPages.Cast(Of TabPage)().Skip(1).Select(Function(p) p.Text).ToArray())
-                 form.MenuItem19.PerformClick()
+                 form.CloseAllTabsMenuItem.PerformClick()
                  Assert.Equal(1, tabs.TabCount)
                  form.Close()
              End Sub)

@@ -47,7 +47,7 @@ Public Class SettingsTests
                             s.EnableWeeklyChecksCheckBox.Checked = False
                             s.OkButton.PerformClick()
                         End Sub)
-                 form.SaveMenuItem.PerformClick()
+                 form.SettingsMenuItem.PerformClick()
                  Assert.True(SettingsStore.GetSendToTray())
                  Assert.False(SettingsStore.GetEnableWeeklyUpdateChecks())
 
@@ -59,7 +59,7 @@ Public Class SettingsTests
                             s.CancelButton.PerformClick()
                         End Sub,
                         Reply(DialogResult.OK))
-                 form.MenuItem29.PerformClick()
+                 form.OptionsMenuItem.PerformClick()
                  Assert.Equal({True, False}, shownAgain)
                  Assert.Equal("", SettingsStore.GetGoogleUsername())
                  Assert.StartsWith("The saved credentials have been cleared", Shown(2))
@@ -85,7 +85,7 @@ Public Class SettingsTests
                             CType(f, Proxy).OkButton.PerformClick()
                         End Sub,
                         Reply(DialogResult.OK))
-                 form.SaveMenuItem.PerformClick()
+                 form.SettingsMenuItem.PerformClick()
                  form.Close()
                  Global.gExplore.My.MyProject.Forms.Proxy = Nothing
                  Assert.Equal({"gExplore Settings", "HTTP Proxy", "Proxy settings saved. gExplore must be restarted to use the new settings."}, Shown)
@@ -128,8 +128,8 @@ Public Class SettingsTests
                             CType(f, SettingsForm).CancelButton.PerformClick()
                         End Sub,
                         Reply(DialogResult.OK))
-                 form.ExtraMenuItem1.PerformClick()
-                 form.SaveMenuItem.PerformClick()
+                 form.CheckForNewerVersionMenuItem.PerformClick()
+                 form.SettingsMenuItem.PerformClick()
                  form.Close()
                  Assert.Equal({Failed, "gExplore Settings", Failed}, Shown)
 
@@ -149,7 +149,7 @@ Public Class SettingsTests
         OnUi(Sub()
                  NewStore()
                  Dim form As MainForm = OpenMainForm()
-                 Dim helpError As Exception = Assert.Throws(Of UriFormatException)(Sub() form.NewFileItem.PerformClick())
+                 Dim helpError As Exception = Assert.Throws(Of UriFormatException)(Sub() form.HelpAndSupportMenuItem.PerformClick())
                  Dim unhandled As New Microsoft.VisualBasic.ApplicationServices.UnhandledExceptionEventArgs(True, helpError)
                  Answer(Reply(DialogResult.OK))
                  Invoke(New Global.gExplore.My.MyApplication(), "MyApplication_UnhandledException", Nothing, unhandled)
@@ -162,9 +162,9 @@ Public Class SettingsTests
                             CType(f, SettingsForm).CancelButton.PerformClick()
                         End Sub,
                         Reply(DialogResult.OK))
-                 form.MenuItem30.PerformClick()
+                 form.ContactUsMenuItem.PerformClick()
                  Invoke(form.EmailPictureBox, "OnClick", EventArgs.Empty)
-                 form.SaveMenuItem.PerformClick()
+                 form.SettingsMenuItem.PerformClick()
                  Dim contact As String = "An error occured while redirecting to the Contact Us page"
                  Assert.Equal({helpError.Message, contact, contact, "gExplore Settings", "Could not retrieve the Kindle Help URL."}, Shown)
                  Assert.True(form.Visible)
@@ -200,7 +200,7 @@ Public Class SettingsTests
                             d.CloseButton.PerformClick()
                         End Sub,
                         ChooseFile(encrypted))
-                 form.ExtraMenuItem2.PerformClick()
+                 form.DecryptFileMenuItem.PerformClick()
                  form.Close()
 
                  Dim target As String = Path.Combine(folder, "notes-decrypted.txt")
@@ -242,7 +242,7 @@ Public Class SettingsTests
                             version = CType(f, About).VersionLabel.Text
                             CType(f, About).OkButton.PerformClick()
                         End Sub)
-                 form.SortBySizeItem.PerformClick()
+                 form.AboutMenuItem.PerformClick()
                  Dim info As String = GetType(About).Assembly.GetCustomAttributes(GetType(Reflection.AssemblyInformationalVersionAttribute), False).Cast(Of Reflection.AssemblyInformationalVersionAttribute)().Single().InformationalVersion
                  Assert.Equal("gExplore - Version " & info, version)
                  Assert.Empty(Application.OpenForms.OfType(Of About)())
@@ -255,17 +255,17 @@ Public Class SettingsTests
         OnUi(Sub()
                  NewStore()
                  Dim form As MainForm = OpenMainForm()
-                 Assert.False(form.Panel33.Visible)
-                 form.ExtraMenuItem3.PerformClick()
-                 Assert.True(form.Panel33.Visible)
-                 Assert.True(form.ExtraMenuItem3.Checked)
-                 form.ExtraMenuItem3.PerformClick()
-                 Assert.False(form.Panel33.Visible)
-                 Assert.False(form.ExtraMenuItem3.Checked)
-                 form.ExtraMenuItem3.PerformClick()
-                 Invoke(form.PictureBox44, "OnClick", EventArgs.Empty)
-                 Assert.False(form.Panel33.Visible)
-                 Assert.False(form.ExtraMenuItem3.Checked)
+                 Assert.False(form.LogPanel.Visible)
+                 form.ViewLogMenuItem.PerformClick()
+                 Assert.True(form.LogPanel.Visible)
+                 Assert.True(form.ViewLogMenuItem.Checked)
+                 form.ViewLogMenuItem.PerformClick()
+                 Assert.False(form.LogPanel.Visible)
+                 Assert.False(form.ViewLogMenuItem.Checked)
+                 form.ViewLogMenuItem.PerformClick()
+                 Invoke(form.CloseLogPanelPictureBox, "OnClick", EventArgs.Empty)
+                 Assert.False(form.LogPanel.Visible)
+                 Assert.False(form.ViewLogMenuItem.Checked)
                  form.Close()
              End Sub)
     End Sub
@@ -282,7 +282,7 @@ Public Class SettingsTests
                  Assert.False(form.ShowInTaskbar)
                  Assert.True(form.TrayIcon.Visible)
                  SetMinimized(form, False)
-                 form.OpenFolderItem.PerformClick()
+                 form.RestoreMenuItem.PerformClick()
                  Assert.True(form.Visible)
                  Assert.Equal(FormWindowState.Normal, form.WindowState)
                  Assert.True(form.ShowInTaskbar)
@@ -294,12 +294,12 @@ Public Class SettingsTests
                  Assert.True(form.Visible)
                  Assert.True(form.ShowInTaskbar)
 
-                 form.NewFolderItem.PerformClick()
+                 form.ExitMenuItemAlt.PerformClick()
                  Assert.True(form.IsDisposed)
              End Sub)
         OnUi(Sub()
                  form = OpenMainForm()
-                 form.OpenMenuItem.PerformClick()
+                 form.ExitMenuItem.PerformClick()
                  Assert.True(form.IsDisposed)
              End Sub)
         OnUi(Sub()

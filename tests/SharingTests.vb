@@ -37,14 +37,14 @@ Public Class SharingTests
                  Dim listed = item.Tag
 
                  Answer(Share("ann@example.com; bob@example.org", True))
-                 form.MenuItem22.PerformClick()
+                 form.ShareMenuItem.PerformClick()
                  Assert.Equal({UserName & " owner", "ann@example.com writer", "bob@example.org writer"}, AclOf(store, plan))
                  Assert.NotSame(listed, item.Tag)
 
                  Dim node = Tree(form).SelectedNode
                  Dim treeTag = node.Tag
                  Answer(Share("cy@example.net", False))
-                 form.MenuItem23.PerformClick()
+                 form.ShareCollectionMenuItem.PerformClick()
                  Assert.Equal({UserName & " owner", "cy@example.net reader"}, AclOf(store, team))
                  Assert.NotSame(treeTag, node.Tag)
                  Assert.Equal({"Share file plan.txt", "Share collection Team"}, Shown)
@@ -65,7 +65,7 @@ Public Class SharingTests
                             stayedOpen = f.Visible
                             CType(f, ShareDialog).CancelButton.PerformClick()
                         End Sub, Reply(DialogResult.OK))
-                 form.MenuItem22.PerformClick()
+                 form.ShareMenuItem.PerformClick()
                  Assert.True(stayedOpen)
                  Assert.Equal({"Share file plan.txt", "Enter one or more valid e-mail addresses, separated by commas."}, Shown)
                  Assert.Equal({UserName & " owner"}, AclOf(store, plan))
@@ -90,8 +90,8 @@ Public Class SharingTests
                                     f.Close()
                                 End Sub
                  Answer(listRows, listRows)
-                 form.MenuItem24.PerformClick()
-                 form.MenuItem26.PerformClick()
+                 form.ViewSharingMenuItem.PerformClick()
+                 form.ViewCollectionSharingMenuItem.PerformClick()
                  Assert.Equal({UserName & " owner", "ann@example.com writer", UserName & " owner", "bob@example.org reader"}, rows)
                  Assert.Equal({"Sharing of file plan.txt", "Sharing of collection Team"}, Shown)
                  form.Close()

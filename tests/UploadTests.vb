@@ -50,7 +50,7 @@ Public Class UploadTests
                             FindNode(picker.FoldersTreeView.Nodes, "Work").Checked = True
                             picker.OK_Button.PerformClick()
                         End Sub)
-                 form.ViewMenuItem.PerformClick()
+                 form.UploadFileMenuItem.PerformClick()
 
                  Assert.DoesNotContain(Shown, Function(s) s.StartsWith("UNANSWERED"))
                  Dim fresh As New DocumentsRequest(New Google.GData.Client.RequestSettings("gExplore", UserName, "secret"))
@@ -77,7 +77,7 @@ Public Class UploadTests
                             upload.CancelButton.PerformClick()
                         End Sub,
                         Reply(DialogResult.OK))
-                 form.ExitMenuItem.PerformClick()
+                 form.UploadFileMenuItemAlt.PerformClick()
 
                  Assert.Equal({"Upload files", "Choose the files to upload."}, Shown)
                  Assert.Empty(store.GetFolders().Entries)
@@ -104,7 +104,7 @@ Public Class UploadTests
                             upload.PathBox.Text = trip
                             upload.OkButton.PerformClick()
                         End Sub)
-                 form.SortMenuItem.PerformClick()
+                 form.UploadFolderMenuItem.PerformClick()
 
                  Assert.Equal({"Upload folder"}, Shown)
                  Dim tripDoc As Document = store.GetFolderContent(work).Entries.Single()
@@ -139,12 +139,12 @@ Public Class UploadTests
                  Answer(Reply(DialogResult.OK))
                  Invoke(list, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.FileDrop, New String() {sheet, missing}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
 
-                 Assert.True(form.Panel33.Visible)
+                 Assert.True(form.LogPanel.Visible)
                  Dim uploaded As Document = store.GetFolderContent(work).Entries.Single()
                  Assert.Equal("budget.csv", uploaded.Title)
                  Assert.Equal(Document.DocumentType.Spreadsheet, uploaded.Type)
-                 Assert.Contains(sheet, form.TextBox34.Text)
-                 Assert.Contains(missing, form.TextBox34.Text)
+                 Assert.Contains(sheet, form.LogTextBox.Text)
+                 Assert.Contains(missing, form.LogTextBox.Text)
                  Assert.Single(Shown)
                  Assert.Contains("gone.txt", Shown(0))
                  form.Close()
