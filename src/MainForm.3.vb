@@ -134,10 +134,10 @@ Partial Public NotInheritable Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Deletes a selected document or object
+    ''' Removes the selected documents from the shown collection
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub DeleteSelectedDocuments()
+    Private Sub RemoveSelectedFromCollection()
 
         If Me.ItemList.SelectedItems.Count > 0 Then
 
@@ -390,10 +390,10 @@ Partial Public NotInheritable Class MainForm
 
 
     ''' <summary>
-    ''' Opens the document dialog for the selected folder
+    ''' Opens the document upload dialog for the selected folder
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub EditDocumentProperties()
+    Private Sub ShowDocumentUploadDialog()
 
         Dim selectedFolder As Document = Nothing
         If Not IsNothing(FileTree.SelectedNode) Then
@@ -425,13 +425,13 @@ Partial Public NotInheritable Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Opens the document dialog
+    ''' Opens the document upload dialog
     ''' </summary>
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub OnPropertiesClicked(ByVal sender As Object, ByVal e As EventArgs) Handles UploadFileMenuItem.Click
-        EditDocumentProperties()
+    Private Sub OnUploadFileClick(ByVal sender As Object, ByVal e As EventArgs) Handles UploadFileMenuItem.Click
+        ShowDocumentUploadDialog()
     End Sub
 
     ''' <summary>
@@ -440,7 +440,7 @@ Partial Public NotInheritable Class MainForm
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub OnSettingsClicked(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPermissionsClicked(ByVal sender As Object, ByVal e As EventArgs)
         My.Forms.PermissionsForm.ShowDialog()
     End Sub
 

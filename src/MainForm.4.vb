@@ -120,7 +120,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OpenSelectedDocument(ByVal sender As Object, ByVal e As System.EventArgs) Handles AdvancedPropertiesMenuItem.Click
+    Private Sub OnAdvancedPropertiesClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles AdvancedPropertiesMenuItem.Click
 
         If ItemList.SelectedItems.Count > 0 Then
 
@@ -137,7 +137,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnOpenSelectedDocumentClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DownloadButton.Click
+    Private Sub OnDownloadButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles DownloadButton.Click
 
         If ItemList.SelectedItems.Count > 0 Then
             Dim doc As Google.Documents.Document = TryCast(ItemList.SelectedItems(0).Tag, Google.Documents.Document)
@@ -150,7 +150,7 @@ Partial Public NotInheritable Class MainForm
 
         If e.Data.GetDataPresent(DataFormats.FileDrop) Then
 
-            SetFolderPaneVisible(True)
+            SetLogPaneVisible(True)
 
             Dim files As String() = CType(e.Data.GetData(DataFormats.FileDrop), String())
             Dim parentFolder As Google.Documents.Document = Nothing
@@ -240,7 +240,7 @@ Partial Public NotInheritable Class MainForm
 
             ElseIf ItemList.SelectedItems.Count > 0 Then
 
-                ' The drag data is the SelectedListViewItemCollection itself. OnListDragOver and
+                ' The drag data is the SelectedListViewItemCollection itself. OnTreeDragOver and
                 ' OnDropOntoTree look it up by that exact type, so the three must stay in step.
                 ItemList.DoDragDrop(ItemList.SelectedItems, DragDropEffects.Move)
 
@@ -264,19 +264,19 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnRefreshFolderClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles UploadFileMenuItemAlt.Click
+    Private Sub OnUploadFileMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles UploadFileMenuItemAlt.Click
 
-        EditDocumentProperties()
-
-    End Sub
-
-    Private Sub OnRenameMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles UploadFolderMenuItemAlt.Click
-
-        ShowRenameDialog()
+        ShowDocumentUploadDialog()
 
     End Sub
 
-    Private Sub ShowRenameDialog()
+    Private Sub OnUploadFolderMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles UploadFolderMenuItemAlt.Click
+
+        ShowFolderUploadDialog()
+
+    End Sub
+
+    Private Sub ShowFolderUploadDialog()
 
         Dim folder As Google.Documents.Document = Nothing
 
@@ -296,13 +296,13 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnRenameButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles UploadFolderMenuItem.Click
+    Private Sub OnUploadFolderClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles UploadFolderMenuItem.Click
 
-        ShowRenameDialog()
+        ShowFolderUploadDialog()
 
     End Sub
 
-    Private Sub OnTreeDocumentOpen(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshButton.Click
+    Private Sub OnRefreshButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshButton.Click
 
         Dim x As Google.Documents.Document
 
@@ -313,7 +313,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnListDragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles FileTree.DragOver
+    Private Sub OnTreeDragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles FileTree.DragOver
 
         Dim items As ListView.SelectedListViewItemCollection = CType(e.Data.GetData(GetType(System.Windows.Forms.ListView.SelectedListViewItemCollection)), ListView.SelectedListViewItemCollection)
 
@@ -379,7 +379,7 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub OnSearchClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SearchButton.Click
 
-        LoadFolderTab()
+        LoadSearchResultsTab()
 
     End Sub
 
@@ -406,7 +406,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub LoadFolderTab()
+    Private Sub LoadSearchResultsTab()
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -564,7 +564,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnEditPropertiesClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RenameFileMenuItem.Click
+    Private Sub OnRenameFileClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RenameFileMenuItem.Click
 
         If ItemList.SelectedItems.Count > 0 Then
 
@@ -629,7 +629,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnTrayIconDoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RestoreMenuItem.Click
+    Private Sub OnRestoreClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RestoreMenuItem.Click
 
         RestoreFromTray()
 
@@ -671,7 +671,7 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnTrayIconMouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles TrayIcon.MouseDoubleClick
+    Private Sub OnTrayIconDoubleClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles TrayIcon.MouseDoubleClick
 
         RestoreFromTray()
 
@@ -736,13 +736,13 @@ Partial Public NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnCreateMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RemoveFromCollectionMenuItem.Click
+    Private Sub OnRemoveFromCollectionClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RemoveFromCollectionMenuItem.Click
 
-        DeleteSelectedDocuments()
+        RemoveSelectedFromCollection()
 
     End Sub
 
-    Private Sub OnSharingClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExportCollectionMenuItem.Click
+    Private Sub OnExportCollectionClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExportCollectionMenuItem.Click
 
         Dim folder As Google.Documents.Document = TryCast(FileTree.SelectedNode.Tag, Google.Documents.Document)
         Dim exportForm As New ExportOptionsForm(_documentService, folder)

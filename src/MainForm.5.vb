@@ -7,7 +7,7 @@ Imports Google.Documents
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    Private Sub OnFolderSelected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshDocumentsMenuItem.Click
+    Private Sub OnRefreshListClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshDocumentsMenuItem.Click
 
         ' With no node selected, the folder contents are loaded with Nothing.
         If Not IsNothing(FileTree.SelectedNode) Then
@@ -24,7 +24,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnDocumentActivated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewFileCollectionsMenuItem.Click
+    Private Sub OnViewFileCollectionsClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewFileCollectionsMenuItem.Click
 
         If (ItemList.SelectedItems.Count > 0) Then
 
@@ -64,7 +64,7 @@ Partial Public Class MainForm
     End Sub
 
 
-    Private Sub OnRenameDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RenameCollectionMenuItem.Click
+    Private Sub OnRenameCollectionClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RenameCollectionMenuItem.Click
 
         If Not IsNothing(FileTree.SelectedNode) Then
 
@@ -72,7 +72,7 @@ Partial Public Class MainForm
             Dim renameForm As New RenameDocumentForm(Me._documentService, folder, False)
             If (renameForm.ShowDialog() = Windows.Forms.DialogResult.OK) Then
 
-                Me.RefreshTreeNode2(folder, FileTree.SelectedNode)
+                Me.RefreshTreeNodeTitle(folder, FileTree.SelectedNode)
                 Me.ShowNodePath(FileTree.SelectedNode)
 
             End If
@@ -83,7 +83,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub RefreshTreeNode2(ByVal document As Google.Documents.Document, ByVal node As TreeNode)
+    Private Sub RefreshTreeNodeTitle(ByVal document As Google.Documents.Document, ByVal node As TreeNode)
 
         ' Set the Wait cursor
         Me.Cursor = Cursors.WaitCursor
@@ -158,11 +158,11 @@ Partial Public Class MainForm
 
     Private Sub OnDeleteMenuClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteFileMenuItem.Click
 
-        Call Me.DeleteSelectedDocuments2()
+        Call Me.DeleteSelectedDocuments()
 
     End Sub
 
-    Private Sub DeleteSelectedDocuments2()
+    Private Sub DeleteSelectedDocuments()
 
 
         If ItemList.SelectedItems.Count > 0 Then
@@ -187,11 +187,11 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnListKeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SearchTextBox.KeyDown
+    Private Sub OnSearchTextKeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles SearchTextBox.KeyDown
 
         If (e.KeyCode = Keys.Enter) Then
 
-            Call Me.LoadFolderTab()
+            Call Me.LoadSearchResultsTab()
             e.Handled = False
             ' SuppressKeyPress keeps the Enter key from also reaching the list control.
             e.SuppressKeyPress = True
@@ -362,7 +362,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnSynchronizeClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckForNewerVersionMenuItem.Click
+    Private Sub OnCheckForUpdatesClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckForNewerVersionMenuItem.Click
         KindleSender.CheckForUpdates(Me, False, Me._documentService)
     End Sub
 
@@ -372,7 +372,7 @@ Partial Public Class MainForm
         decryptForm.Dispose()
     End Sub
 
-    Private Sub OnToggleFolderPane(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewLogMenuItem.Click
+    Private Sub OnToggleLogPane(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewLogMenuItem.Click
 
         ' The Checked value is read before it is flipped, so the pane's visibility and the check
         ' mark end up matching.
@@ -381,7 +381,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub SetFolderPaneVisible(ByVal visible As Boolean)
+    Private Sub SetLogPaneVisible(ByVal visible As Boolean)
 
         LogPanel.Visible = visible
         ViewLogMenuItem.Checked = visible
@@ -411,8 +411,8 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnHideFolderPane(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseLogPanelPictureBox.Click
-        Me.SetFolderPaneVisible(False)
+    Private Sub OnHideLogPane(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseLogPanelPictureBox.Click
+        Me.SetLogPaneVisible(False)
     End Sub
 
     Private Sub OnResetStatusText(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileTree.DragLeave
@@ -421,7 +421,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnContextMenuOpening2(ByVal sender As System.Object, ByVal e As CancelEventArgs) Handles SearchResultsContextMenu.Opening
+    Private Sub OnSearchResultsMenuOpening(ByVal sender As System.Object, ByVal e As CancelEventArgs) Handles SearchResultsContextMenu.Opening
 
         Dim listView As ListView = TabControl.SelectedTab.Controls(0)
 
@@ -445,7 +445,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnViewSelectedDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownloadMenuItem.Click
+    Private Sub OnDownloadSelectedDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DownloadMenuItem.Click
 
         ' Get the currently selected tab
         Dim listView As ListView = TabControl.SelectedTab.Controls(0)
@@ -509,7 +509,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnOpenSelectedDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewCollectionsMenuItem.Click
+    Private Sub OnViewSelectedDocumentCollections(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewCollectionsMenuItem.Click
 
         ' Get the currently selected tab
         Dim listView As ListView = TabControl.SelectedTab.Controls(0)
@@ -579,7 +579,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnMoveToFolder(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendToKindleMenuItem.Click
+    Private Sub OnSendToKindleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendToKindleMenuItem.Click
 
         If ItemList.SelectedItems.Count > 0 Then
 
@@ -593,13 +593,13 @@ Partial Public Class MainForm
 
             Next item
 
-            Me.SaveDocumentsToFolder(documents)
+            Me.SendDocumentsToKindle(documents)
 
         End If
 
     End Sub
 
-    Private Sub SaveDocumentsToFolder(ByVal documents As List(Of Google.Documents.Document))
+    Private Sub SendDocumentsToKindle(ByVal documents As List(Of Google.Documents.Document))
 
         ' Sending needs a sharing group in the settings. Without one, the user is offered the
         ' settings form instead.
@@ -641,7 +641,7 @@ Partial Public Class MainForm
                 If (optionsForm.ShowDialog = Windows.Forms.DialogResult.OK) Then
 
                     ' Share files. 
-                    SaveDocumentsToFolder(documents)
+                    SendDocumentsToKindle(documents)
 
                 End If
 
@@ -653,7 +653,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnDownloadDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UploadNewVersionMenuItem.Click
+    Private Sub OnUploadNewVersionClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UploadNewVersionMenuItem.Click
 
         If ItemList.SelectedItems.Count > 0 Then
 
@@ -722,7 +722,7 @@ Partial Public Class MainForm
         Return updatedEntry
     End Function
 
-    Private Sub OnEditSelectedDocument(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewParentCollectionsMenuItem.Click
+    Private Sub OnViewParentCollectionsClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewParentCollectionsMenuItem.Click
 
         If Not IsNothing(FileTree.SelectedNode) Then
 
@@ -756,7 +756,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub OnShowCollaborators(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EmailFileMenuItem.Click
+    Private Sub OnEmailFileClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EmailFileMenuItem.Click
 
         If ItemList.SelectedItems.Count > 0 Then
 

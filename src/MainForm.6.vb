@@ -28,7 +28,7 @@ Partial Public NotInheritable Class MainForm
 
 #End Region
 
-   Private Sub OpenSelectedDocument2(sender As Object, e As EventArgs) Handles EditLocallyMenuItem.Click
+   Private Sub OnEditLocallyClick(sender As Object, e As EventArgs) Handles EditLocallyMenuItem.Click
       Dim lv As ListView = DirectCast(Me.TabControl.SelectedTab.Controls(0), ListView)
       If lv.SelectedItems.Count > 0 Then
          Dim lvSelectedItem As ListViewItem

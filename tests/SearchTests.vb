@@ -46,7 +46,7 @@ Public Class SearchTests
                  Assert.Equal(3, byTitle.Items(0).ImageIndex)
 
                  form.SearchContentsCheckBox.Checked = True
-                 Invoke(form, "OnListKeyDown", form.SearchTextBox, New KeyEventArgs(Keys.Enter))
+                 Invoke(form, "OnSearchTextKeyDown", form.SearchTextBox, New KeyEventArgs(Keys.Enter))
                  Dim byContent = CType(form.TabControl.SelectedTab.Controls(0), ListView)
                  Assert.Equal({"Budget 2024.xls", "notes.txt"}, Titles(byContent))
                  Assert.Equal(2, byContent.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "notes.txt").ImageIndex)
@@ -62,10 +62,10 @@ Public Class SearchTests
                  AddFile(store, "plan.txt", "x")
                  Dim form = OpenMainForm()
                  Dim list = Search(form, "plan")
-                 Invoke(form, "OnContextMenuOpening2", Nothing, New CancelEventArgs())
+                 Invoke(form, "OnSearchResultsMenuOpening", Nothing, New CancelEventArgs())
                  Assert.False(form.SearchResultOpenInBrowserMenuItem.Enabled Or form.DownloadMenuItem.Enabled Or form.SearchShareMenuItem.Enabled Or form.SearchViewSharingMenuItem.Enabled Or form.ViewCollectionsMenuItem.Enabled Or form.SearchDeleteFileMenuItem.Enabled)
                  list.Items(0).Selected = True
-                 Invoke(form, "OnContextMenuOpening2", Nothing, New CancelEventArgs())
+                 Invoke(form, "OnSearchResultsMenuOpening", Nothing, New CancelEventArgs())
                  Assert.True(form.SearchResultOpenInBrowserMenuItem.Enabled And form.DownloadMenuItem.Enabled And form.SearchShareMenuItem.Enabled And form.SearchViewSharingMenuItem.Enabled And form.ViewCollectionsMenuItem.Enabled And form.SearchDeleteFileMenuItem.Enabled)
                  form.Close()
              End Sub)
