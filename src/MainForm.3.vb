@@ -40,7 +40,7 @@ Partial Public NotInheritable Class MainForm
 
         ' The proxy is set on the request made just above, so this line must come after
         ' SetRequest.
-        CType(_documentService.GetRequest, FeedRequest(Of DocumentsService)).Proxy = CType(_documentService.GetProxy, IWebProxy)
+        _documentService.GetRequest.Proxy = _documentService.GetProxy
 
         'request the feed
         Dim feed As Feed(Of Document) = _documentService.GetRequest.GetFolders()
@@ -86,7 +86,7 @@ Partial Public NotInheritable Class MainForm
             ' The request and proxy are set up again only when there is no service yet.
             If IsNothing(_documentService.GetRequest) Then
                 _documentService.SetRequest(New DocumentsRequest(_documentService.GetRequestSettings))
-                CType(_documentService.GetRequest, FeedRequest(Of DocumentsService)).Proxy = CType(_documentService.GetProxy, IWebProxy)
+                _documentService.GetRequest.Proxy = _documentService.GetProxy
             End If
 
             Dim feed As Feed(Of Document) = Nothing
@@ -201,18 +201,18 @@ Partial Public NotInheritable Class MainForm
     ''' <summary>
     ''' Adds the passed nodes as child nodes to an already existing node
     ''' </summary>
-    ''' <param name="treenode">The nodes of the parent node</param>
-    ''' <param name="spreadsheet">The parent Document</param>
-    ''' <param name="spreadsheetList">The list of Documents</param>
+    ''' <param name="nodes">The nodes of the parent node</param>
+    ''' <param name="parent">The parent Document</param>
+    ''' <param name="documents">The list of Documents</param>
     ''' <remarks></remarks>
-    Private Sub AddChildNodes(ByVal treenode As TreeNodeCollection, ByVal spreadsheet As Document, ByVal spreadsheetList As List(Of Document))
+    Private Sub AddChildNodes(ByVal nodes As TreeNodeCollection, ByVal parent As Document, ByVal documents As List(Of Document))
 
         ' Children are matched on the parent's Self link. An entry with several parent folders
         ' gets a node under each of them.
-        For Each ss As Document In spreadsheetList
-            If ss.ParentFolders.Contains(spreadsheet.Self) Then
-                Dim node = AddTreeNode(treenode, ss)
-                AddChildNodes(node.Nodes, ss, spreadsheetList)
+        For Each child As Document In documents
+            If child.ParentFolders.Contains(parent.Self) Then
+                Dim node = AddTreeNode(nodes, child)
+                AddChildNodes(node.Nodes, child, documents)
             End If
         Next
     End Sub
@@ -220,21 +220,21 @@ Partial Public NotInheritable Class MainForm
     ''' <summary>
     ''' Finds the node that holds a given document
     ''' </summary>
-    ''' <param name="treenode"></param>
+    ''' <param name="nodes"></param>
     ''' <param name="doc"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Private Function FindTreeNode(ByVal treenode As TreeNodeCollection, ByVal doc As Document) As TreeNode
+    Private Function FindTreeNode(ByVal nodes As TreeNodeCollection, ByVal doc As Document) As TreeNode
         Dim node As TreeNode
         ' Depth-first search by Id that returns the first match, or Nothing when no node holds the
         ' document.
-        For Each node In treenode
-            Dim docn As Document = TryCast(node.Tag, Document)
-            If Not IsNothing(docn) AndAlso docn.Id = doc.Id Then
+        For Each node In nodes
+            Dim nodeDoc As Document = TryCast(node.Tag, Document)
+            If Not IsNothing(nodeDoc) AndAlso nodeDoc.Id = doc.Id Then
                 Return node
             Else
-                Dim nn = FindTreeNode(node.Nodes, doc)
-                If Not nn Is Nothing Then Return nn
+                Dim found = FindTreeNode(node.Nodes, doc)
+                If Not found Is Nothing Then Return found
             End If
         Next
         Return Nothing
@@ -243,67 +243,59 @@ Partial Public NotInheritable Class MainForm
     ''' <summary>
     ''' Adds a Document to a TreeNodeCollection
     ''' </summary>
-    ''' <param name="treenode"></param>
-    ''' <param name="spreadsheet"></param>
+    ''' <param name="nodes"></param>
+    ''' <param name="doc"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Private Function AddTreeNode(ByVal treenode As TreeNodeCollection, ByVal spreadsheet As Document) As TreeNode
-        Dim node As TreeNode = New TreeNode(spreadsheet.Title)
-        node.Tag = spreadsheet
-
-        Dim toolstripMenuItem As ToolStripMenuItem = New ToolStripMenuItem()
-        toolstripMenuItem.Text = spreadsheet.Title
-
+    Private Function AddTreeNode(ByVal nodes As TreeNodeCollection, ByVal doc As Document) As TreeNode
+        Dim node As TreeNode = New TreeNode(doc.Title)
+        node.Tag = doc
 
         ' Icon indices used here: folder 7 (same as the root), document 2, spreadsheet 3,
         ' presentation 4, PDF 5, and any other type 2.
-        If spreadsheet.Type = Document.DocumentType.Folder Then
+        If doc.Type = Document.DocumentType.Folder Then
             node.ImageIndex = 7
             node.SelectedImageIndex = 7
-        ElseIf spreadsheet.Type = Document.DocumentType.Document Then
+        ElseIf doc.Type = Document.DocumentType.Document Then
             node.ImageIndex = 2
             node.SelectedImageIndex = 2
-            toolstripMenuItem.ImageIndex = 2
-        ElseIf spreadsheet.Type = Document.DocumentType.Spreadsheet Then
+        ElseIf doc.Type = Document.DocumentType.Spreadsheet Then
             node.ImageIndex = 3
             node.SelectedImageIndex = 3
-            toolstripMenuItem.ImageIndex = 3
-        ElseIf spreadsheet.Type = Document.DocumentType.Presentation Then
+        ElseIf doc.Type = Document.DocumentType.Presentation Then
             node.ImageIndex = 4
             node.SelectedImageIndex = 4
-            toolstripMenuItem.ImageIndex = 4
-        ElseIf spreadsheet.Type = Document.DocumentType.PDF Then
+        ElseIf doc.Type = Document.DocumentType.PDF Then
             node.ImageIndex = 5
             node.SelectedImageIndex = 5
-            toolstripMenuItem.ImageIndex = 5
         Else
             node.ImageIndex = 2
             node.SelectedImageIndex = 2
         End If
 
-        treenode.Add(node)
+        nodes.Add(node)
         Return node
     End Function
 
     ''' <summary>
     ''' Finds the nodes of the parent folder of a given document
     ''' </summary>
-    ''' <param name="treenode"></param>
+    ''' <param name="nodes"></param>
     ''' <param name="doc"></param>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Private Function FindParentNodeCollection(ByVal treenode As TreeNodeCollection, ByVal doc As Document) As TreeNodeCollection
+    Private Function FindParentNodeCollection(ByVal nodes As TreeNodeCollection, ByVal doc As Document) As TreeNodeCollection
         ' Depth-first search that returns the child collection of the first node whose document is
         ' a parent of doc. Untagged nodes such as the root are not matched, but their children are
         ' still searched.
         Dim node As TreeNode
-        For Each node In treenode
-            Dim docn As Document = TryCast(node.Tag, Document)
-            If docn IsNot Nothing AndAlso doc.ParentFolders.Contains(docn.Self) Then
+        For Each node In nodes
+            Dim nodeDoc As Document = TryCast(node.Tag, Document)
+            If nodeDoc IsNot Nothing AndAlso doc.ParentFolders.Contains(nodeDoc.Self) Then
                 Return node.Nodes
             Else
-                Dim nn = FindParentNodeCollection(node.Nodes, doc)
-                If Not nn Is Nothing Then Return nn
+                Dim found = FindParentNodeCollection(node.Nodes, doc)
+                If Not found Is Nothing Then Return found
             End If
         Next
         Return Nothing
@@ -400,18 +392,18 @@ Partial Public NotInheritable Class MainForm
             selectedFolder = TryCast(FileTree.SelectedNode.Tag, Document)
         End If
 
-        Dim mv As DocumentUploadForm = New DocumentUploadForm(_documentService, selectedFolder)
-        Dim dlgrslt As DialogResult = mv.ShowDialog()
+        Dim uploadForm As DocumentUploadForm = New DocumentUploadForm(_documentService, selectedFolder)
+        Dim result As DialogResult = uploadForm.ShowDialog()
 
         ' the folder listing is refreshed when the selected folder was changed
-        If dlgrslt = Windows.Forms.DialogResult.OK Then
+        If result = Windows.Forms.DialogResult.OK Then
 
             Dim doc As Document
             If Not IsNothing(selectedFolder) Then
 
                 ' The dialog must return at least one document when it closes with OK. The listing
                 ' is reloaded only when the first returned document is the selected folder.
-                doc = mv.GetDocuments()(0)
+                doc = uploadForm.GetDocuments()(0)
                 If doc.ResourceId = selectedFolder.ResourceId Then
 
                     LoadFolderContents(selectedFolder)
@@ -421,7 +413,7 @@ Partial Public NotInheritable Class MainForm
         End If
 
         ' A form shown with ShowDialog is not disposed when it closes, so it is disposed here.
-        mv.Dispose()
+        uploadForm.Dispose()
     End Sub
 
     ''' <summary>
@@ -542,7 +534,7 @@ Partial Public NotInheritable Class MainForm
 
             ' Stays True only if every selected item is a PDF and none is a document. The first
             ' item that fails the test ends the loop.
-            Dim MustContinue As Boolean = True
+            Dim onlyPdfs As Boolean = True
 
             Dim item As ListViewItem
             For Each item In ItemList.SelectedItems
@@ -550,13 +542,13 @@ Partial Public NotInheritable Class MainForm
 
                 'only enabled the PDF menu item if there are only PDF files highlighted
                 If doc.DocumentEntry.IsDocument Or doc.DocumentEntry.IsPDF = False Then
-                    MustContinue = False
+                    onlyPdfs = False
                     Exit For
 
                 End If
             Next
 
-            SendToKindleMenuItem.Enabled = (MustContinue)
+            SendToKindleMenuItem.Enabled = (onlyPdfs)
 
         End If
 
@@ -598,8 +590,6 @@ Partial Public NotInheritable Class MainForm
     ''' <param name="doc"></param>
     ''' <remarks></remarks>
     Private Sub SaveDocumentAs(ByVal doc As Document)
-        Dim strFileName As String = String.Empty
-
         ' Presentation is tested first, then spreadsheet, then document, and all other types use
         ' the last filter.
         If doc.DocumentEntry.IsPresentation Then
@@ -621,10 +611,10 @@ Partial Public NotInheritable Class MainForm
 
         If SaveDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
             'write the stream
-            Dim _MyOutputFile As String = DownloadDocument(doc, SaveDialog.FileName)
+            Dim outputFile As String = DownloadDocument(doc, SaveDialog.FileName)
             ' Only a non-empty path returned by DownloadDocument counts as saved. Otherwise
             ' neither the decrypt offer nor the success message appears.
-            If _MyOutputFile <> String.Empty Then
+            If outputFile <> String.Empty Then
 
                 ' Decryption is offered before the success message, and only for titles ending
                 ' with the crypto extension from resources.
@@ -644,13 +634,13 @@ Partial Public NotInheritable Class MainForm
     ''' <summary>
     ''' Writes the stream to a file
     ''' </summary>
-    ''' <param name="sr"></param>
+    ''' <param name="content"></param>
     ''' <remarks></remarks>
-    Private Sub DownloadToFile(ByVal sr As Stream, ByVal fileoutput As String, ByVal doc As Document)
+    Private Sub DownloadToFile(ByVal content As Stream, ByVal fileName As String, ByVal doc As Document)
         Cursor = Cursors.WaitCursor
 
         Dim progress As ProgressForm = Nothing
-        ' With a size of zero there is no progress window and no percentage. The same check at 646
+        ' With a size of zero there is no progress window and no percentage. The same check in the loop
         ' keeps the percent step from dividing by zero.
         If doc.QuotaBytesUsed > 0 Then
             ' The progress maximum comes from QuotaBytesUsed. Sizes above Int32.MaxValue make
@@ -672,13 +662,13 @@ Partial Public NotInheritable Class MainForm
         Try
             ' FileMode.Create truncates an existing file. The save dialog has already asked before
             ' overwriting.
-            fs = New FileStream(fileoutput, FileMode.Create)
+            fs = New FileStream(fileName, FileMode.Create)
 
             ' write the file to disk
             Do
                 ' Read can return fewer than bufferSize bytes, so only bytesread bytes are written. A
                 ' return of 0 marks the end of the stream; that pass writes nothing and the loop ends.
-                bytesread = sr.Read(buffer, 0, bufferSize)
+                bytesread = content.Read(buffer, 0, bufferSize)
                 fs.Write(buffer, 0, bytesread)
                 ' allow the UI to update itself so that is doesn't look hung to the user
                 Application.DoEvents()
@@ -695,7 +685,7 @@ Partial Public NotInheritable Class MainForm
                     ' Example: 3,072 of 4,096 bytes gives 75. Math.Round with 0 digits rounds halves
                     ' to even, so 2.5 shows as 2. The value is not capped, so a stream longer than
                     ' QuotaBytesUsed shows more than 100.
-                    Dim percent As Integer = Convert.ToInt32(Math.Round(CType(bytesWritten, Double) / CType(doc.QuotaBytesUsed, Double) * 100, 0))
+                    Dim percent As Integer = Convert.ToInt32(Math.Round(bytesWritten / doc.QuotaBytesUsed * 100, 0))
                     StatusStripLabel.Text = My.Resources.Form1_WriteStream_1 & doc.Title & My.Resources.Form1_WriteStream_6 & percent.ToString() & My.Resources.Form1_WriteStream_7
                 End If
 
@@ -704,7 +694,7 @@ Partial Public NotInheritable Class MainForm
         Finally
             If Not IsNothing(fs) Then fs.Close()
             Cursor = Cursors.Default
-            sr.Close()
+            content.Close()
 
             If IsNothing(progress) = False Then
                 progress.Close()

@@ -5,9 +5,9 @@ Partial Public NotInheritable Class MainForm
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Downloads a document from Google Docs. If a CNPath is provided it will be used, otherwise the temp folder is used
+    ''' Downloads a document from Google Docs. If a targetPath is provided it will be used, otherwise the temp folder is used
     ''' </summary>
-    Public Function DownloadDocument(ByVal doc As Google.Documents.Document, ByVal CNPath As String) As String
+    Public Function DownloadDocument(ByVal doc As Google.Documents.Document, ByVal targetPath As String) As String
 
         Try
 
@@ -25,8 +25,8 @@ Partial Public NotInheritable Class MainForm
 
             ' A caller path replaces the whole temp path, but the export format is still taken
             ' from the title.
-            If CNPath <> String.Empty Then
-                filePath = CNPath
+            If targetPath <> String.Empty Then
+                filePath = targetPath
             End If
 
             ' A new request is built from the current Settings and given the service proxy before
@@ -304,12 +304,12 @@ Partial Public NotInheritable Class MainForm
 
     Private Sub OnRefreshButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RefreshButton.Click
 
-        Dim x As Google.Documents.Document
+        Dim folder As Google.Documents.Document
 
         ' This assumes a node is selected.
-        x = TryCast(Me.FileTree.SelectedNode.Tag, Google.Documents.Document)
+        folder = TryCast(Me.FileTree.SelectedNode.Tag, Google.Documents.Document)
 
-        LoadFolderContents(x)
+        LoadFolderContents(folder)
 
     End Sub
 
@@ -402,7 +402,7 @@ Partial Public NotInheritable Class MainForm
         End If
 
         clickedList.Tag = comparer
-        CType(sender, ListView).Sort()
+        clickedList.Sort()
 
     End Sub
 
@@ -481,7 +481,7 @@ Partial Public NotInheritable Class MainForm
         item.ImageIndex = GetImageIndex(doc.DocumentEntry)
         ' The Updated date must stay at SubItems(1), since RefreshListItem rewrites that position.
         item.SubItems.Add(doc.DocumentEntry.Updated.ToString())
-        item.SubItems.Add(ReservedClass.FormatBytes(CLng(doc.QuotaBytesUsed)))
+        item.SubItems.Add(ReservedClass.FormatBytes(doc.QuotaBytesUsed))
         item.Tag = doc
 
         ' Group indexes 0 to 3 assume ItemList has at least four groups in this order.

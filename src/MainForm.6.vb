@@ -29,12 +29,9 @@ Partial Public NotInheritable Class MainForm
 #End Region
 
    Private Sub OnEditLocallyClick(sender As Object, e As EventArgs) Handles EditLocallyMenuItem.Click
-      Dim lv As ListView = DirectCast(Me.TabControl.SelectedTab.Controls(0), ListView)
-      If lv.SelectedItems.Count > 0 Then
-         Dim lvSelectedItem As ListViewItem
-         lvSelectedItem = lv.SelectedItems(0)
-
-         Dim doc As Document = TryCast(Me.ItemList().SelectedItems(0).Tag, Document)
+      Dim listView As ListView = DirectCast(Me.TabControl.SelectedTab.Controls(0), ListView)
+      If listView.SelectedItems.Count > 0 Then
+         Dim doc As Document = TryCast(Me.ItemList.SelectedItems(0).Tag, Document)
          Dim initialHash As String, eventualHash As String
          Dim fileName As String = Me.DownloadDocument(doc, String.Empty)
 
@@ -57,7 +54,7 @@ Partial Public NotInheritable Class MainForm
          If initialHash = eventualHash Then Return
 
          If MsgBox("Do you want to upload this file?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "gExplorer") = MsgBoxResult.Yes Then
-            Dim folder As Document = TryCast(Me.FileTree().SelectedNode?.Tag, Document)
+            Dim folder As Document = TryCast(Me.FileTree.SelectedNode?.Tag, Document)
             ' The old entry is deleted only once the upload has completed without an error.
             Dim completed As GData.AsyncOperationCompletedEventHandler = Sub(s, args)
                                                                             OnUploadCompleted(s, args)
