@@ -363,7 +363,7 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub OnCheckForUpdatesClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckForNewerVersionMenuItem.Click
-        KindleSender.CheckForUpdates(Me, False, Me._documentService)
+        UpdateChecker.CheckForUpdates(Me, False, Me._documentService)
     End Sub
 
     Private Sub OnDecryptFileClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DecryptFileMenuItem.Click
@@ -623,7 +623,7 @@ Partial Public Class MainForm
             Next
 
             Try
-                MailSender.SendSupportMail(Me._documentService, list)
+                MailSender.SendToKindle(Me._documentService, list)
                 MsgBox("The selected file(s) were successfully submitted for sharing with " & SettingsStore.GetKindleEmail() & ".", MsgBoxStyle.Information)
             Catch ex As Exception
                 Logger.WriteException(ex)

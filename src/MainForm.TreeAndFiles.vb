@@ -359,7 +359,7 @@ Partial Public NotInheritable Class MainForm
         ' DateDiff with DateInterval.Day counts day boundaries. A last check 8 days ago runs the
         ' check; one 7 days ago does not.
         If DateDiff(DateInterval.Day, SettingsStore.GetLastCheckDate(), Now) > 7 AndAlso SettingsStore.GetEnableWeeklyUpdateChecks() Then
-            KindleSender.CheckForUpdates(Me, True, _documentService)
+            UpdateChecker.CheckForUpdates(Me, True, _documentService)
         End If
 
         If SettingsStore.ShowWelcome() Then

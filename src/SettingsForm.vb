@@ -122,7 +122,7 @@ Public NotInheritable Class SettingsForm
     Private Sub CheckForUpdatesButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckForUpdatesButton.Click
 
         Try
-            KindleSender.CheckForUpdates(Me, False, Me.DocsClient)
+            UpdateChecker.CheckForUpdates(Me, False, Me.DocsClient)
         Catch ex As Exception
             ' Resets the cursor so a failed check never leaves a wait cursor on this form.
             Me.Cursor = Cursors.Default

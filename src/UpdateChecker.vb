@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Asks the program's web service whether a newer version is out.
 ''' </summary>
-Public NotInheritable Class KindleSender
+Public NotInheritable Class UpdateChecker
 
     ''' <summary>
     ''' Compares the service's current version with this one and offers the download when it is
