@@ -8,7 +8,7 @@ Public NotInheritable Class DocumentViewerForm
         Me.Text = doc.Title
         AddProperty("Title", doc.Title)
         AddProperty("Type", doc.Type.ToString())
-        AddProperty("Size", ReservedClass.FormatBytes(doc.QuotaBytesUsed))
+        AddProperty("Size", ByteSizeFormatter.FormatBytes(doc.QuotaBytesUsed))
         AddProperty("Updated", doc.Updated.ToString())
         AddProperty("Starred", If(doc.DocumentEntry.IsStarred, "Yes", "No"))
         AddProperty("Collections", doc.ParentFolders.Count.ToString())

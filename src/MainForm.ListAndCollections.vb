@@ -16,7 +16,7 @@ Partial Public NotInheritable Class MainForm
             ' "pdf" and a temp path ending in the stripped title. A title without an extension is
             ' exported as "htm" and gets ".html" appended.
             Dim extension As String = Path.GetExtension(doc.Title).Replace(".", String.Empty)
-            Dim filePath As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), TextFilter.StripMarkup(doc.Title))
+            Dim filePath As String = System.IO.Path.Combine(System.IO.Path.GetTempPath(), TextFilter.RemoveInvalidFileNameChars(doc.Title))
 
             If extension = String.Empty Then
                 extension = "htm"
@@ -481,7 +481,7 @@ Partial Public NotInheritable Class MainForm
         item.ImageIndex = GetImageIndex(doc.DocumentEntry)
         ' The Updated date must stay at SubItems(1), since RefreshListItem rewrites that position.
         item.SubItems.Add(doc.DocumentEntry.Updated.ToString())
-        item.SubItems.Add(ReservedClass.FormatBytes(doc.QuotaBytesUsed))
+        item.SubItems.Add(ByteSizeFormatter.FormatBytes(doc.QuotaBytesUsed))
         item.Tag = doc
 
         ' Group indexes 0 to 3 assume ItemList has at least four groups in this order.
@@ -763,7 +763,7 @@ Partial Public NotInheritable Class MainForm
 
                 ' The dialog's result text is used as the resource id to fetch. The new node shows
                 ' the entered name, not the fetched title.
-                Dim newFolder As Google.Documents.Document = _documentService.GetDocument(dialog.GetResultText())
+                Dim newFolder As Google.Documents.Document = _documentService.GetDocument(dialog.GetCreatedResourceId())
 
                 Dim newNode As New TreeNode(dialog.GetEnteredName())
                 newNode.Tag = newFolder

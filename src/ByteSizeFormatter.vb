@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Has only shared members, and NotInheritable means it cannot be a base class.
 ''' </summary>
-Public NotInheritable Class ReservedClass
+Public NotInheritable Class ByteSizeFormatter
 
     ''' <summary>
     ''' A byte count as people read it: "512 B", "1.5 KB", "2.3 MB".
