@@ -4,7 +4,7 @@
 <Global.Microsoft.VisualBasic.HideModuleNameAttribute(), _
  Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "4.0.0.0"), _
  Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
-Friend Module Resources2
+Friend Module AppResources
 
     Private resourceMan As Global.System.Resources.ResourceManager
 
@@ -15,7 +15,7 @@ Friend Module Resources2
     '''</summary>
     Friend Function GetResourceManager() As Global.System.Resources.ResourceManager
         If Object.ReferenceEquals(resourceMan, Nothing) Then
-            Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("gExplore.Resources", GetType(Resources2).Assembly)
+            Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("gExplore.Resources", GetType(AppResources).Assembly)
             resourceMan = temp
         End If
         Return resourceMan
