@@ -31,7 +31,7 @@ Public NotInheritable Class ExportOptionsForm
             For Each doc As Google.Documents.Document In client.GetRequest().GetFolderContent(folder).Entries
                 If doc.Type <> Google.Documents.Document.DocumentType.Folder Then
                     Using content As Stream = client.GetRequest().Download(doc, Path.GetExtension(doc.Title).Replace(".", String.Empty)), _
-                          target As FileStream = File.Create(Path.Combine(FolderBox.Text.Trim(), TextFilter.StripMarkup(doc.Title)))
+                          target As FileStream = File.Create(Path.Combine(FolderBox.Text.Trim(), TextFilter.RemoveInvalidFileNameChars(doc.Title)))
                         content.CopyTo(target)
                     End Using
                     saved += 1

@@ -34,7 +34,7 @@ Public NotInheritable Class SendDocumentForm
     Private Sub OkButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
         ' Recipients are checked before any export, so an invalid address never triggers
         ' downloads.
-        If TextFilter.MatchesPattern(SendToTextBox.Text) Then
+        If TextFilter.IsEmailAddressList(SendToTextBox.Text) Then
             Cursor = Cursors.WaitCursor
 
             Dim FullPathsOfExportedDocuments As New List(Of String)

@@ -14,7 +14,7 @@ Public NotInheritable Class ShareDialog
     End Sub
 
     Private Sub OkButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OkButton.Click
-        If Not TextFilter.MatchesPattern(AddressBox.Text) Then
+        If Not TextFilter.IsEmailAddressList(AddressBox.Text) Then
             MsgBox("Enter one or more valid e-mail addresses, separated by commas.", MsgBoxStyle.Critical)
             AddressBox.Focus()
             Return

@@ -8,7 +8,7 @@ Public NotInheritable Class TextFilter
     ''' <summary>
     ''' Leaves out the characters a file name cannot hold.
     ''' </summary>
-    Public Shared Function StripMarkup(ByVal title As String) As String
+    Public Shared Function RemoveInvalidFileNameChars(ByVal title As String) As String
         Return Regex.Replace(title, "[\\/:*?""<>|\x00-\x1F]", String.Empty)
     End Function
 
@@ -16,7 +16,7 @@ Public NotInheritable Class TextFilter
     ''' True when text holds one or more e-mail addresses, separated by commas or semicolons, and
     ''' each of them is one.
     ''' </summary>
-    Public Shared Function MatchesPattern(ByVal text As String) As Boolean
+    Public Shared Function IsEmailAddressList(ByVal text As String) As Boolean
         Dim addresses As String() = text.Split(New Char() {","c, ";"c}, StringSplitOptions.RemoveEmptyEntries)
         For Each address As String In addresses
             If Not Regex.IsMatch(address.Trim(), "^[^@\s]+@[^@\s]+\.[^@\s]+$") Then Return False
