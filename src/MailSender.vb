@@ -34,7 +34,7 @@ Public NotInheritable Class MailSender
     ''' <summary>
     ''' Sends the files to the Kindle address of the settings.
     ''' </summary>
-    Public Shared Sub SendSupportMail(ByVal client As DocumentsClient, ByVal files As List(Of String))
+    Public Shared Sub SendToKindle(ByVal client As DocumentsClient, ByVal files As List(Of String))
         SendMail(client, client.GetUserName(), SettingsStore.GetKindleEmail() & "@kindle.com", String.Empty, String.Empty, files)
     End Sub
 
