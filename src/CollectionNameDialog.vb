@@ -5,7 +5,7 @@ Public NotInheritable Class CollectionNameDialog
 
     Private ReadOnly client As DocumentsClient
     Private ReadOnly parent As Google.Documents.Document
-    Private resultText As String
+    Private createdResourceId As String
 
     Public Sub New(ByVal client As DocumentsClient, ByVal parent As Google.Documents.Document)
         InitializeComponent()
@@ -14,8 +14,8 @@ Public NotInheritable Class CollectionNameDialog
     End Sub
 
     ''' <summary>The new collection's resource id.</summary>
-    Public Function GetResultText() As String
-        Return resultText
+    Public Function GetCreatedResourceId() As String
+        Return createdResourceId
     End Function
 
     Public Function GetEnteredName() As String
@@ -32,7 +32,7 @@ Public NotInheritable Class CollectionNameDialog
             client.RefreshDocuments()
             Dim folder As Google.Documents.Document = client.GetRequest().CreateDocument(New Google.Documents.Document With {.Title = GetEnteredName(), .Type = Google.Documents.Document.DocumentType.Folder})
             If parent IsNot Nothing Then client.GetRequest().MoveDocumentTo(parent, folder)
-            resultText = folder.ResourceId
+            createdResourceId = folder.ResourceId
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
         Catch ex As Exception
