@@ -23,7 +23,7 @@ Partial Class SettingsForm
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(SettingsForm))
-        Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
+        Me.ButtonPanel = New System.Windows.Forms.TableLayoutPanel()
         Me.OkButton = New System.Windows.Forms.Button()
         Me.CancelButton = New System.Windows.Forms.Button()
         Me.CredentialsGroup = New System.Windows.Forms.GroupBox()
@@ -34,10 +34,10 @@ Partial Class SettingsForm
         Me.EnableWeeklyChecksCheckBox = New System.Windows.Forms.CheckBox()
         Me.CheckForUpdatesButton = New System.Windows.Forms.Button()
         Me.SettingsTabs = New System.Windows.Forms.TabControl()
-        Me.TabPage1 = New System.Windows.Forms.TabPage()
+        Me.GeneralTab = New System.Windows.Forms.TabPage()
         Me.ProxyGroup = New System.Windows.Forms.GroupBox()
         Me.ProxyButton = New System.Windows.Forms.Button()
-        Me.GroupBox5 = New System.Windows.Forms.GroupBox()
+        Me.LogGroup = New System.Windows.Forms.GroupBox()
         Me.ViewLogButton = New System.Windows.Forms.Button()
         Me.KindleTab = New System.Windows.Forms.TabPage()
         Me.KindleGroup = New System.Windows.Forms.GroupBox()
@@ -61,34 +61,34 @@ Partial Class SettingsForm
         Me.SmtpRadioButton = New System.Windows.Forms.RadioButton()
         Me.GmailRadioButton = New System.Windows.Forms.RadioButton()
         Me.FileDialog = New System.Windows.Forms.OpenFileDialog()
-        Me.TableLayoutPanel1.SuspendLayout()
+        Me.ButtonPanel.SuspendLayout()
         Me.CredentialsGroup.SuspendLayout()
         Me.TrayGroup.SuspendLayout()
         Me.UpdatesGroup.SuspendLayout()
         Me.SettingsTabs.SuspendLayout()
-        Me.TabPage1.SuspendLayout()
+        Me.GeneralTab.SuspendLayout()
         Me.ProxyGroup.SuspendLayout()
-        Me.GroupBox5.SuspendLayout()
+        Me.LogGroup.SuspendLayout()
         Me.KindleTab.SuspendLayout()
         Me.KindleGroup.SuspendLayout()
         Me.MailSettingsTab.SuspendLayout()
         Me.CustomMailGroup.SuspendLayout()
         Me.SuspendLayout()
         '
-        'TableLayoutPanel1
+        'ButtonPanel
         '
-        Me.TableLayoutPanel1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.TableLayoutPanel1.ColumnCount = 2
-        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
-        Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
-        Me.TableLayoutPanel1.Controls.Add(Me.OkButton, 0, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.CancelButton, 1, 0)
-        Me.TableLayoutPanel1.Location = New System.Drawing.Point(309, 325)
-        Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
-        Me.TableLayoutPanel1.RowCount = 1
-        Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
-        Me.TableLayoutPanel1.Size = New System.Drawing.Size(146, 29)
-        Me.TableLayoutPanel1.TabIndex = 0
+        Me.ButtonPanel.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.ButtonPanel.ColumnCount = 2
+        Me.ButtonPanel.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.ButtonPanel.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.ButtonPanel.Controls.Add(Me.OkButton, 0, 0)
+        Me.ButtonPanel.Controls.Add(Me.CancelButton, 1, 0)
+        Me.ButtonPanel.Location = New System.Drawing.Point(309, 325)
+        Me.ButtonPanel.Name = "TableLayoutPanel1"
+        Me.ButtonPanel.RowCount = 1
+        Me.ButtonPanel.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
+        Me.ButtonPanel.Size = New System.Drawing.Size(146, 29)
+        Me.ButtonPanel.TabIndex = 0
         '
         'OkButton
         '
@@ -179,7 +179,7 @@ Partial Class SettingsForm
         '
         'SettingsTabs
         '
-        Me.SettingsTabs.Controls.Add(Me.TabPage1)
+        Me.SettingsTabs.Controls.Add(Me.GeneralTab)
         Me.SettingsTabs.Controls.Add(Me.KindleTab)
         Me.SettingsTabs.Controls.Add(Me.MailSettingsTab)
         Me.SettingsTabs.Location = New System.Drawing.Point(12, 12)
@@ -188,20 +188,20 @@ Partial Class SettingsForm
         Me.SettingsTabs.Size = New System.Drawing.Size(444, 303)
         Me.SettingsTabs.TabIndex = 3
         '
-        'TabPage1
+        'GeneralTab
         '
-        Me.TabPage1.Controls.Add(Me.ProxyGroup)
-        Me.TabPage1.Controls.Add(Me.GroupBox5)
-        Me.TabPage1.Controls.Add(Me.TrayGroup)
-        Me.TabPage1.Controls.Add(Me.UpdatesGroup)
-        Me.TabPage1.Controls.Add(Me.CredentialsGroup)
-        Me.TabPage1.Location = New System.Drawing.Point(4, 22)
-        Me.TabPage1.Name = "TabPage1"
-        Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage1.Size = New System.Drawing.Size(436, 277)
-        Me.TabPage1.TabIndex = 0
-        Me.TabPage1.Text = "General"
-        Me.TabPage1.UseVisualStyleBackColor = True
+        Me.GeneralTab.Controls.Add(Me.ProxyGroup)
+        Me.GeneralTab.Controls.Add(Me.LogGroup)
+        Me.GeneralTab.Controls.Add(Me.TrayGroup)
+        Me.GeneralTab.Controls.Add(Me.UpdatesGroup)
+        Me.GeneralTab.Controls.Add(Me.CredentialsGroup)
+        Me.GeneralTab.Location = New System.Drawing.Point(4, 22)
+        Me.GeneralTab.Name = "TabPage1"
+        Me.GeneralTab.Padding = New System.Windows.Forms.Padding(3)
+        Me.GeneralTab.Size = New System.Drawing.Size(436, 277)
+        Me.GeneralTab.TabIndex = 0
+        Me.GeneralTab.Text = "General"
+        Me.GeneralTab.UseVisualStyleBackColor = True
         '
         'ProxyGroup
         '
@@ -222,15 +222,15 @@ Partial Class SettingsForm
         Me.ProxyButton.Text = "HTTP Proxy..."
         Me.ProxyButton.UseVisualStyleBackColor = True
         '
-        'GroupBox5
+        'LogGroup
         '
-        Me.GroupBox5.Controls.Add(Me.ViewLogButton)
-        Me.GroupBox5.Location = New System.Drawing.Point(227, 173)
-        Me.GroupBox5.Name = "GroupBox5"
-        Me.GroupBox5.Size = New System.Drawing.Size(192, 84)
-        Me.GroupBox5.TabIndex = 3
-        Me.GroupBox5.TabStop = False
-        Me.GroupBox5.Text = "Log"
+        Me.LogGroup.Controls.Add(Me.ViewLogButton)
+        Me.LogGroup.Location = New System.Drawing.Point(227, 173)
+        Me.LogGroup.Name = "GroupBox5"
+        Me.LogGroup.Size = New System.Drawing.Size(192, 84)
+        Me.LogGroup.TabIndex = 3
+        Me.LogGroup.TabStop = False
+        Me.LogGroup.Text = "Log"
         '
         'ViewLogButton
         '
@@ -464,7 +464,7 @@ Partial Class SettingsForm
         MyBase.CancelButton = Me.CancelButton
         Me.ClientSize = New System.Drawing.Size(467, 366)
         Me.Controls.Add(Me.SettingsTabs)
-        Me.Controls.Add(Me.TableLayoutPanel1)
+        Me.Controls.Add(Me.ButtonPanel)
         Me.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
@@ -474,15 +474,15 @@ Partial Class SettingsForm
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "gExplore Settings"
-        Me.TableLayoutPanel1.ResumeLayout(False)
+        Me.ButtonPanel.ResumeLayout(False)
         Me.CredentialsGroup.ResumeLayout(False)
         Me.TrayGroup.ResumeLayout(False)
         Me.TrayGroup.PerformLayout()
         Me.UpdatesGroup.ResumeLayout(False)
         Me.SettingsTabs.ResumeLayout(False)
-        Me.TabPage1.ResumeLayout(False)
+        Me.GeneralTab.ResumeLayout(False)
         Me.ProxyGroup.ResumeLayout(False)
-        Me.GroupBox5.ResumeLayout(False)
+        Me.LogGroup.ResumeLayout(False)
         Me.KindleTab.ResumeLayout(False)
         Me.KindleGroup.ResumeLayout(False)
         Me.KindleGroup.PerformLayout()
@@ -493,7 +493,7 @@ Partial Class SettingsForm
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents ButtonPanel As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents OkButton As System.Windows.Forms.Button
     Friend Shadows WithEvents CancelButton As System.Windows.Forms.Button
     Friend WithEvents CredentialsGroup As System.Windows.Forms.GroupBox
@@ -503,14 +503,14 @@ Partial Class SettingsForm
     Friend WithEvents UpdatesGroup As System.Windows.Forms.GroupBox
     Friend WithEvents CheckForUpdatesButton As System.Windows.Forms.Button
     Friend WithEvents SettingsTabs As System.Windows.Forms.TabControl
-    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents GeneralTab As System.Windows.Forms.TabPage
     Friend WithEvents KindleTab As System.Windows.Forms.TabPage
     Friend WithEvents KindleGroup As System.Windows.Forms.GroupBox
     Friend WithEvents KindleEmailBox As System.Windows.Forms.TextBox
     Friend WithEvents KindleEmailLabel As System.Windows.Forms.Label
     Friend WithEvents KindleNoteLabel As System.Windows.Forms.Label
     Friend WithEvents KindleHelpLinkLabel As System.Windows.Forms.LinkLabel
-    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents LogGroup As System.Windows.Forms.GroupBox
     Friend WithEvents ViewLogButton As System.Windows.Forms.Button
     Friend WithEvents EnableWeeklyChecksCheckBox As System.Windows.Forms.CheckBox
     Friend WithEvents ProxyGroup As System.Windows.Forms.GroupBox
