@@ -25,15 +25,15 @@ Partial Class About
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(About))
         Me.OkButton = New System.Windows.Forms.Button
         Me.VersionLabel = New System.Windows.Forms.Label
-        Me.Label3 = New System.Windows.Forms.Label
-        Me.PictureBox1 = New System.Windows.Forms.PictureBox
-        Me.PictureBox2 = New System.Windows.Forms.PictureBox
-        Me.Label1 = New System.Windows.Forms.Label
-        Me.Label2 = New System.Windows.Forms.Label
+        Me.TitleLabel = New System.Windows.Forms.Label
+        Me.LogoPictureBox = New System.Windows.Forms.PictureBox
+        Me.HeaderPictureBox = New System.Windows.Forms.PictureBox
+        Me.WebsiteLabel = New System.Windows.Forms.Label
+        Me.HelpLabel = New System.Windows.Forms.Label
         Me.WebsiteLinkLabel = New System.Windows.Forms.LinkLabel
-        Me.Label4 = New System.Windows.Forms.Label
-        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.NoticeLabel = New System.Windows.Forms.Label
+        CType(Me.LogoPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.HeaderPictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'OkButton
@@ -55,56 +55,56 @@ Partial Class About
         Me.VersionLabel.TabIndex = 29
         Me.VersionLabel.Text = "Label1"
         '
-        'Label3
+        'TitleLabel
         '
-        Me.Label3.AutoSize = True
-        Me.Label3.BackColor = System.Drawing.Color.White
-        Me.Label3.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label3.Location = New System.Drawing.Point(12, 9)
-        Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(107, 16)
-        Me.Label3.TabIndex = 28
-        Me.Label3.Text = "Application Title"
+        Me.TitleLabel.AutoSize = True
+        Me.TitleLabel.BackColor = System.Drawing.Color.White
+        Me.TitleLabel.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TitleLabel.Location = New System.Drawing.Point(12, 9)
+        Me.TitleLabel.Name = "Label3"
+        Me.TitleLabel.Size = New System.Drawing.Size(107, 16)
+        Me.TitleLabel.TabIndex = 28
+        Me.TitleLabel.Text = "Application Title"
         '
-        'PictureBox1
+        'LogoPictureBox
         '
-        Me.PictureBox1.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.PictureBox1.BackColor = System.Drawing.Color.White
-        Me.PictureBox1.Image = CType(resources.GetObject("PictureBox1.Image"), System.Drawing.Image)
-        Me.PictureBox1.Location = New System.Drawing.Point(277, 9)
-        Me.PictureBox1.Name = "PictureBox1"
-        Me.PictureBox1.Size = New System.Drawing.Size(48, 50)
-        Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
-        Me.PictureBox1.TabIndex = 26
-        Me.PictureBox1.TabStop = False
+        Me.LogoPictureBox.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.LogoPictureBox.BackColor = System.Drawing.Color.White
+        Me.LogoPictureBox.Image = CType(resources.GetObject("PictureBox1.Image"), System.Drawing.Image)
+        Me.LogoPictureBox.Location = New System.Drawing.Point(277, 9)
+        Me.LogoPictureBox.Name = "PictureBox1"
+        Me.LogoPictureBox.Size = New System.Drawing.Size(48, 50)
+        Me.LogoPictureBox.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.LogoPictureBox.TabIndex = 26
+        Me.LogoPictureBox.TabStop = False
         '
-        'PictureBox2
+        'HeaderPictureBox
         '
-        Me.PictureBox2.BackColor = System.Drawing.Color.White
-        Me.PictureBox2.Dock = System.Windows.Forms.DockStyle.Top
-        Me.PictureBox2.Location = New System.Drawing.Point(0, 0)
-        Me.PictureBox2.Name = "PictureBox2"
-        Me.PictureBox2.Size = New System.Drawing.Size(339, 63)
-        Me.PictureBox2.TabIndex = 27
-        Me.PictureBox2.TabStop = False
+        Me.HeaderPictureBox.BackColor = System.Drawing.Color.White
+        Me.HeaderPictureBox.Dock = System.Windows.Forms.DockStyle.Top
+        Me.HeaderPictureBox.Location = New System.Drawing.Point(0, 0)
+        Me.HeaderPictureBox.Name = "PictureBox2"
+        Me.HeaderPictureBox.Size = New System.Drawing.Size(339, 63)
+        Me.HeaderPictureBox.TabIndex = 27
+        Me.HeaderPictureBox.TabStop = False
         '
-        'Label1
+        'WebsiteLabel
         '
-        Me.Label1.AutoSize = True
-        Me.Label1.Location = New System.Drawing.Point(16, 88)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(49, 13)
-        Me.Label1.TabIndex = 30
-        Me.Label1.Text = "Website:"
+        Me.WebsiteLabel.AutoSize = True
+        Me.WebsiteLabel.Location = New System.Drawing.Point(16, 88)
+        Me.WebsiteLabel.Name = "Label1"
+        Me.WebsiteLabel.Size = New System.Drawing.Size(49, 13)
+        Me.WebsiteLabel.TabIndex = 30
+        Me.WebsiteLabel.Text = "Website:"
         '
-        'Label2
+        'HelpLabel
         '
-        Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(16, 111)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(98, 13)
-        Me.Label2.TabIndex = 31
-        Me.Label2.Text = "Context-Sensitive Help:"
+        Me.HelpLabel.AutoSize = True
+        Me.HelpLabel.Location = New System.Drawing.Point(16, 111)
+        Me.HelpLabel.Name = "Label2"
+        Me.HelpLabel.Size = New System.Drawing.Size(98, 13)
+        Me.HelpLabel.TabIndex = 31
+        Me.HelpLabel.Text = "Context-Sensitive Help:"
         '
         'WebsiteLinkLabel
         '
@@ -116,28 +116,28 @@ Partial Class About
         Me.WebsiteLinkLabel.TabStop = True
         Me.WebsiteLinkLabel.Text = "http://velnemex.com"
         '
-        'Label4
+        'NoticeLabel
         '
-        Me.Label4.AutoSize = True
-        Me.Label4.Location = New System.Drawing.Point(16, 155)
-        Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(275, 13)
-        Me.Label4.TabIndex = 33
-        Me.Label4.Text = "Important Notice: Pressing F1 in the application for help. "
+        Me.NoticeLabel.AutoSize = True
+        Me.NoticeLabel.Location = New System.Drawing.Point(16, 155)
+        Me.NoticeLabel.Name = "Label4"
+        Me.NoticeLabel.Size = New System.Drawing.Size(275, 13)
+        Me.NoticeLabel.TabIndex = 33
+        Me.NoticeLabel.Text = "Important Notice: Pressing F1 in the application for help. "
         '
         'About
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(339, 237)
-        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.NoticeLabel)
         Me.Controls.Add(Me.WebsiteLinkLabel)
-        Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.HelpLabel)
+        Me.Controls.Add(Me.WebsiteLabel)
         Me.Controls.Add(Me.VersionLabel)
-        Me.Controls.Add(Me.Label3)
-        Me.Controls.Add(Me.PictureBox1)
-        Me.Controls.Add(Me.PictureBox2)
+        Me.Controls.Add(Me.TitleLabel)
+        Me.Controls.Add(Me.LogoPictureBox)
+        Me.Controls.Add(Me.HeaderPictureBox)
         Me.Controls.Add(Me.OkButton)
         Me.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
@@ -148,20 +148,20 @@ Partial Class About
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Application Title"
-        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.PictureBox2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LogoPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.HeaderPictureBox, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
     Friend WithEvents OkButton As System.Windows.Forms.Button
     Friend WithEvents VersionLabel As System.Windows.Forms.Label
-    Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
-    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
-    Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TitleLabel As System.Windows.Forms.Label
+    Friend WithEvents LogoPictureBox As System.Windows.Forms.PictureBox
+    Friend WithEvents HeaderPictureBox As System.Windows.Forms.PictureBox
+    Friend WithEvents WebsiteLabel As System.Windows.Forms.Label
+    Friend WithEvents HelpLabel As System.Windows.Forms.Label
     Friend WithEvents WebsiteLinkLabel As System.Windows.Forms.LinkLabel
-    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents NoticeLabel As System.Windows.Forms.Label
 
 End Class
