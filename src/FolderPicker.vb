@@ -11,12 +11,12 @@ Public NotInheritable Class FolderPicker
     Private ReadOnly canSelectAll As Boolean
 
 
-    Public Sub New(ByVal gSart As DocumentsClient, ByVal multipleChoose As Boolean, ByVal selectAll As Boolean)
+    Public Sub New(ByVal client As DocumentsClient, ByVal multipleChoose As Boolean, ByVal selectAll As Boolean)
 
         ' This call is required by the designer.
         InitializeComponent()
 
-        session = gSart
+        session = client
         canMultipleChoose = multipleChoose
         canSelectAll = selectAll
         ' This overrides the designer's CheckBoxes = True, so ticking is offered only in
@@ -81,20 +81,20 @@ Public NotInheritable Class FolderPicker
         Me.Close()
     End Sub
 
-    Private Sub SelectFoldersForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FolderPicker_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         updateTree()
     End Sub
 
     Private Sub updateTree()
         Cursor = Cursors.WaitCursor
         FoldersTreeView.Nodes.Clear()
-        Dim myNode As TreeNode
+        Dim rootNode As TreeNode
 
         If canSelectAll Then
-            myNode = New TreeNode
-            myNode.Text = "мои документы"
+            rootNode = New TreeNode
+            rootNode.Text = "мои документы"
 
-            FoldersTreeView.Nodes.Add(myNode)
+            FoldersTreeView.Nodes.Add(rootNode)
         End If
 
 
@@ -120,16 +120,16 @@ Public NotInheritable Class FolderPicker
             If f.ParentFolders.Count = 0 Then
                 If f.Type <> Document.DocumentType.Folder Then
                     If canSelectAll Then
-                        ' myNode is assigned only when canSelectAll is set, which is the only case
+                        ' rootNode is assigned only when canSelectAll is set, which is the only case
                         ' that reads it here.
-                        InsertNode(myNode.Nodes, f)
+                        InsertNode(rootNode.Nodes, f)
                     Else
                         InsertNode(FoldersTreeView.Nodes, f)
                     End If
                 Else
                     Dim tn As TreeNode
                     If canSelectAll Then
-                        tn = InsertNode(myNode.Nodes, f)
+                        tn = InsertNode(rootNode.Nodes, f)
                     Else
                         tn = InsertNode(FoldersTreeView.Nodes, f)
                     End If
@@ -141,8 +141,8 @@ Public NotInheritable Class FolderPicker
             End If
         Next
 
-        If myNode IsNot Nothing Then
-            myNode.Expand()
+        If rootNode IsNot Nothing Then
+            rootNode.Expand()
         End If
         Cursor = Cursors.Default
     End Sub
