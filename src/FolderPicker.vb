@@ -101,7 +101,7 @@ Public NotInheritable Class FolderPicker
         With session
             .SetRequest(New DocumentsRequest(.GetRequestSettings()))
             ' This runs before GetFolders so the folder request uses the session's proxy.
-            CType(session.GetRequest(), Global.Google.GData.Client.FeedRequest(Of Global.Google.GData.Documents.DocumentsService)).Proxy = session.GetProxy()
+            session.GetRequest().Proxy = session.GetProxy()
         End With
 
 
@@ -150,8 +150,6 @@ Public NotInheritable Class FolderPicker
     Private Function InsertNode(ByVal nodes As TreeNodeCollection, ByVal f As Document) As TreeNode
         Dim tn As TreeNode = New TreeNode(f.Title)
         tn.Tag = f
-        Dim mn As ToolStripMenuItem = New ToolStripMenuItem
-        mn.Text = f.Title
         tn.ImageIndex = 0
         tn.SelectedImageIndex = 0
 
