@@ -8,7 +8,7 @@ Friend NotInheritable Class CryptoHelper
     Private Shared password As String = "password"
 
     Public Shared Function Encrypt(strEncrypt As String) As String
-        Dim bmKey As Byte() = {&H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0} 'placeholder IV
+        Dim iv As Byte() = {&H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0} 'placeholder IV
         Dim encrypted As Byte() = Nothing
         Dim plainBytes As Byte()
         Dim intLen As Integer
@@ -33,7 +33,7 @@ Friend NotInheritable Class CryptoHelper
 
         Try
             cryptStream = New CryptoStream(memStream,
-                AES.CreateEncryptor(keyBytes, bmKey),
+                AES.CreateEncryptor(keyBytes, iv),
                 CryptoStreamMode.Write)
             cryptStream.Write(plainBytes, 0, plainBytes.Length)
             cryptStream.FlushFinalBlock()
@@ -60,11 +60,11 @@ Friend NotInheritable Class CryptoHelper
 
     Public Shared Function Decrypt(strDecrypt As String) As String
 
-        Dim passByte As Byte() = {&H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0} 'placeholder IV
+        Dim iv As Byte() = {&H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0, &H0} 'placeholder IV
         Dim memStream As MemoryStream
         Dim cryptStream As CryptoStream
         Dim keyBytes As Byte()
-        Dim BM2 As Byte()
+        Dim plainBytes As Byte()
         Dim testStr As String = String.Empty
         Dim AES As New AesManaged
         Dim bytearray As Byte()
@@ -88,17 +88,17 @@ Friend NotInheritable Class CryptoHelper
         ' A wrong key or corrupt data throws here, for the caller to report.
         Try
             cryptStream = New CryptoStream(memStream,
-                                        AES.CreateDecryptor(keyBytes, passByte),
+                                        AES.CreateDecryptor(keyBytes, iv),
                                         CryptoStreamMode.Read)
             Dim plainStream As New MemoryStream
             cryptStream.CopyTo(plainStream)
-            BM2 = plainStream.ToArray()
+            plainBytes = plainStream.ToArray()
             cryptStream.Close()
         Finally
             memStream.Close()
         End Try
 
-        Dim ut = System.Text.Encoding.UTF8.GetString(BM2)
+        Dim ut = System.Text.Encoding.UTF8.GetString(plainBytes)
         Return ut
 
     End Function
@@ -139,11 +139,11 @@ Friend NotInheritable Class CryptoHelper
         Dim bytearray As Byte() = sEncoding.GetBytes(_str)
 
         Hash = sh.ComputeHash(bytearray)
-        strHash = Encrypt(Hash)
+        strHash = ToHex(Hash)
         Return strHash
     End Function
 
-    Private Shared Function Encrypt(arr As Byte()) As String
+    Private Shared Function ToHex(arr As Byte()) As String
         Dim b As String = String.Empty
         For m = 0 To arr.Length - 1
             b &= arr(m).ToString("X2")
