@@ -51,7 +51,7 @@ Friend NotInheritable Class CryptoHelper
     Public Shared Function IsBase64String(text As String) As Boolean
         ' Check if the string passed in is in fact a base 64 string. This will eliminate the confusion of trying to decrypt non-encrypted strings.
         Try
-            Dim b As Byte() = Convert.FromBase64String(text)
+            Convert.FromBase64String(text)
             Return True
         Catch ex As Exception
             Return False
@@ -65,7 +65,6 @@ Friend NotInheritable Class CryptoHelper
         Dim cryptStream As CryptoStream
         Dim keyBytes As Byte()
         Dim plainBytes As Byte()
-        Dim testStr As String = String.Empty
         Dim AES As New AesManaged
         Dim bytearray As Byte()
 
@@ -98,8 +97,7 @@ Friend NotInheritable Class CryptoHelper
             memStream.Close()
         End Try
 
-        Dim ut = System.Text.Encoding.UTF8.GetString(plainBytes)
-        Return ut
+        Return System.Text.Encoding.UTF8.GetString(plainBytes)
 
     End Function
 
