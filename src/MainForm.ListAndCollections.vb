@@ -761,7 +761,7 @@ Partial Public NotInheritable Class MainForm
 
             If dialog.ShowDialog() = DialogResult.OK Then
 
-                ' The dialog's result text is used as the resource id to fetch. The new node shows
+                ' The new collection is fetched by its resource id. The new node shows
                 ' the entered name, not the fetched title.
                 Dim newFolder As Google.Documents.Document = _documentService.GetDocument(dialog.GetCreatedResourceId())
 
