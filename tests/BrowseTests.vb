@@ -1,7 +1,7 @@
 Imports Google.Documents
 
 ''' <summary>
-''' Issue 2: signing in, and browsing the account's collections and files.
+''' Signing in, and browsing the account's collections and files.
 ''' </summary>
 Public Class BrowseTests
 

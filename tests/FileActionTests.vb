@@ -4,7 +4,7 @@ Imports System.Threading
 Imports Google.Documents
 
 ''' <summary>
-''' The file actions of the main window's list (issue 3), each fired through its own control.
+''' The file actions of the main window's list, each fired through its own control.
 ''' </summary>
 Public Class FileActionTests
 
